@@ -1,0 +1,64 @@
+Partial Class GARVEVEL_APP
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents CheckBox_X_Mg_T3 As System.Windows.Forms.CheckBox
+    Friend WithEvents Label34 As System.Windows.Forms.Label
+    Friend WithEvents CheckBox_Xmg_T3 As System.Windows.Forms.CheckBox
+    Friend WithEvents Label_TFmax_T3 As System.Windows.Forms.Label
+    Friend WithEvents CheckBox_Y_Mg_T3 As System.Windows.Forms.CheckBox
+    Friend WithEvents Label36 As System.Windows.Forms.Label
+    Friend WithEvents CheckBox_Ymg_T3 As System.Windows.Forms.CheckBox
+    Friend WithEvents Label_Mgr_T3 As System.Windows.Forms.Label
+    Friend WithEvents Label_Isp_T3 As System.Windows.Forms.Label
+    Friend WithEvents Label_Ito_T3 As System.Windows.Forms.Label
+    Friend WithEvents Label_M_LEVEL_T3 As System.Windows.Forms.Label
+    Friend WithEvents Label_Tburn_T3 As System.Windows.Forms.Label
+    Friend WithEvents Label_Favg_T3 As System.Windows.Forms.Label
+    Friend WithEvents Label43 As System.Windows.Forms.Label
+    Friend WithEvents Label44 As System.Windows.Forms.Label
+    Friend WithEvents Label_Fmax_T3 As System.Windows.Forms.Label
+    Friend WithEvents Label_CLASS_T3 As System.Windows.Forms.Label
+    Friend WithEvents CheckBox_CHC_T3 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox_CHB_T3 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox_CHA_T3 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox_CHT_T3 As System.Windows.Forms.CheckBox
+    Friend WithEvents Button_RESET_T3 As System.Windows.Forms.Button
+    Friend WithEvents Button_IMG_T3 As System.Windows.Forms.Button
+    Friend WithEvents Button_OPEN_T3 As System.Windows.Forms.Button
+    Friend WithEvents Button_PLOT_T3 As System.Windows.Forms.Button
+    Friend WithEvents ShapeContainer4 As Microsoft.VisualBasic.PowerPacks.ShapeContainer
+    Friend WithEvents LineShape18 As Microsoft.VisualBasic.PowerPacks.LineShape
+    Friend WithEvents LineShape17 As Microsoft.VisualBasic.PowerPacks.LineShape
+    Friend WithEvents LineShape16 As Microsoft.VisualBasic.PowerPacks.LineShape
+    Friend WithEvents LineShape15 As Microsoft.VisualBasic.PowerPacks.LineShape
+    Friend WithEvents LineShape14 As Microsoft.VisualBasic.PowerPacks.LineShape
+    Friend WithEvents LineShape13 As Microsoft.VisualBasic.PowerPacks.LineShape
+    Friend WithEvents TabPage4 As System.Windows.Forms.TabPage
+    Friend WithEvents Chart_T2 As System.Windows.Forms.DataVisualization.Charting.Chart
+    Friend WithEvents CheckBox_INCREMENTAL_T2 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox_WAIVER_T2 As System.Windows.Forms.CheckBox
+    Friend WithEvents Label19 As System.Windows.Forms.Label
+    Friend WithEvents TextBox_STEADY_STATE_T2 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox_INCREMENTS_T2 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox_WAIVER_T2 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox_Ymax_T2 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox_Ymin_T2 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox_NOTES_T2 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox_COEF_T_T2 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox_COEF_C_T2 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox_COEF_B_T2 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox_COEF_A_T2 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox_MGR_T2 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox_TRIG_PORT_T2 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox_TEST_N_T2 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox_TEST_NAME_T2 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox_Xmax_T2 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox_Xmin_T2 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox_INPUT_T2 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox_OUTPUT_T2 As System.Windows.Forms.TextBox
+    Friend WithEvents CheckBox_X_Mg_T2 As System.Windows.Forms.CheckBox
+    Friend WithEvents Label20 As System.Windows.Forms.Label
+    Friend WithEvents CheckBox_Xmg_T2 As System.Windows.Forms.CheckBox
+    Friend WithEvents Label_TFmax_T2 As System.Windows.Forms.Label
+
+End Class

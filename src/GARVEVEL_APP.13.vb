@@ -438,7 +438,7 @@ Partial Public Class GARVEVEL_APP
         System.Diagnostics.Process.Start("explorer.exe", Directory.GetCurrentDirectory)
     End Sub
 
-    Private Sub Button_GLCD_THRUST_STAND_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button_GLCD_THRUST_STAND_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_GLCD_THRUST_STAND.Click
 
         If Button_GLCD_THRUST_STAND.BackColor = Color.Green Then
             ' This click only shows a warning when the input or output is not empty. It starts no

@@ -41,6 +41,14 @@ Partial Public Class GARVEVEL_APP
     Dim dt_T6_SUMMARY As New DataTable
     Dim dt_T7_SUMMARY As New DataTable
     Dim dt_T8_SUMMARY As New DataTable
+    Dim y1, y2, y3, y4, y5, y6, y7, y8, y9, y10 As Double
+    Dim waiver, steady_state, f_end_time, fmax_value, fmax_time, ito, isp, mgr, mgr_start, mgr_end, tburn As Double
+    Dim CH2_y_min_abs, CH2_y_max_abs, CH3_y_min_abs, CH3_y_max_abs, CH4_y_min_abs, CH4_y_max_abs, CH5_y_min_abs, CH5_y_max_abs As Double
+    Dim x_min, x_max, array_counter, linecount, pHandle1, HID_Connected, weight As Integer
+    Dim motor_level, help_txt, SaveString As String
+    Dim temp_string_array() As String
+    Dim dft_data() As Double
+    Dim objMutex As System.Threading.Mutex
 
     Public Sub New()
         InitializeComponent()

@@ -1,0 +1,195 @@
+' Stand-in for the third-party DSPLib library (not available here), written for this program.
+' Only the members GARVEVEL_APP calls are provided (see Button_DFT_Click and the Math.Round calls).
+Imports System.Drawing
+Imports System.Linq
+Imports System.Numerics
+Imports System.Windows.Forms
+Imports System.Windows.Forms.DataVisualization.Charting
+
+Namespace DSPLib
+
+    Public Class DSP
+
+        Public Class Window
+            Public Enum Type
+                HFT95
+            End Enum
+
+            ' Periodic window of the given length, w(n) = sum_k (-1)^k a_k cos(2*pi*k*n/N).
+            Public Shared Function Coefficients(ByVal windowType As Type, ByVal points As UInteger) As Double()
+                Dim a() As Double
+                Select Case windowType
+                    Case Type.HFT95 ' flat-top, Heinzel/Ruediger/Schilling 2002
+                        a = {1.0, 1.9383379, 1.3045202, 0.402827, 0.0350665}
+                    Case Else
+                        Throw New ArgumentException("Unsupported window type: " & windowType.ToString())
+                End Select
+                Dim w(CInt(points) - 1) As Double
+                For n As Integer = 0 To w.Length - 1
+                    Dim z As Double = 2.0 * System.Math.PI * n / points
+                    Dim s As Double = 0
+                    For k As Integer = 0 To a.Length - 1
+                        s += If(k Mod 2 = 0, 1.0, -1.0) * a(k) * System.Math.Cos(k * z)
+                    Next
+                    w(n) = s
+                Next
+                Return w
+            End Function
+
+            Public Class ScaleFactor
+                ' Factor that restores the amplitude of a sine after windowing: 1 / mean(window).
+                Public Shared Function Signal(ByVal windowCoefficients() As Double) As Double
+                    Return 1.0 / windowCoefficients.Average()
+                End Function
+            End Class
+        End Class
+
+        Public Class Math
+            Public Shared Function Multiply(ByVal a() As Double, ByVal b() As Double) As Double()
+                If a.Length <> b.Length Then Throw New ArgumentException("Arrays must have the same length.")
+                Return a.Select(Function(v, i) v * b(i)).ToArray()
+            End Function
+
+            Public Shared Function Multiply(ByVal a() As Double, ByVal factor As Double) As Double()
+                Return a.Select(Function(v) v * factor).ToArray()
+            End Function
+
+            ' Same rounding as System.Math.Round(Double, Integer) (banker's rounding).
+            Public Shared Function Round(ByVal value As Double, ByVal digits As Integer) As Double
+                Return System.Math.Round(value, digits)
+            End Function
+        End Class
+
+        Public Class ConvertComplex
+            Public Shared Function ToMagnitude(ByVal values() As Complex) As Double()
+                Return values.Select(Function(c) c.Magnitude).ToArray()
+            End Function
+        End Class
+
+        Public Class ConvertMagnitude
+            Public Shared Function ToMagnitudeDBV(ByVal magnitude() As Double) As Double()
+                Return magnitude.Select(Function(m) 20.0 * System.Math.Log10(m)).ToArray()
+            End Function
+        End Class
+
+        ' Plain DFT using a twiddle table. The input (inputLength samples) is followed by zeroPadding
+        ' zeros, so N = inputLength + zeroPadding. Results are scaled by the number of real samples so
+        ' that a windowed sine of amplitude A reads A after multiplying by Window.ScaleFactor.Signal.
+        Public Class DFT
+            Private mInputLength As Integer
+            Private mLength As Integer
+            Private mFull As Boolean
+            Private mCos() As Double, mSin() As Double
+
+            Public Sub Initialize(ByVal inputLength As UInteger, Optional ByVal zeroPadding As UInteger = 0,
+                                  Optional ByVal fullFrequencyData As Boolean = False)
+                mInputLength = CInt(inputLength)
+                mLength = CInt(inputLength + zeroPadding)
+                mFull = fullFrequencyData
+                ReDim mCos(mLength - 1), mSin(mLength - 1)
+                For i As Integer = 0 To mLength - 1
+                    mCos(i) = System.Math.Cos(2.0 * System.Math.PI * i / mLength)
+                    mSin(i) = System.Math.Sin(2.0 * System.Math.PI * i / mLength)
+                Next
+            End Sub
+
+            ' Single-sided spectrum (N/2+1 bins, non-DC/Nyquist bins doubled), or all N bins if full.
+            Public Function Execute(ByVal timeSeries() As Double) As Complex()
+                If mLength = 0 Then Throw New InvalidOperationException("Call Initialize first.")
+                If timeSeries.Length > mLength Then Throw New ArgumentException("Input longer than the DFT length.")
+                Dim bins As Integer = If(mFull, mLength, mLength \ 2 + 1)
+                Dim r(bins - 1) As Complex
+                For k As Integer = 0 To bins - 1
+                    Dim re As Double = 0, im As Double = 0
+                    Dim idx As Long = 0
+                    For n As Integer = 0 To timeSeries.Length - 1
+                        re += timeSeries(n) * mCos(CInt(idx))
+                        im -= timeSeries(n) * mSin(CInt(idx))
+                        idx += k
+                        If idx >= mLength Then idx -= mLength
+                    Next
+                    Dim scale As Double = 1.0 / mInputLength
+                    If Not mFull AndAlso k > 0 AndAlso 2 * k <> mLength Then scale *= 2.0
+                    r(k) = New Complex(re * scale, im * scale)
+                Next
+                Return r
+            End Function
+
+            ' Bin frequencies k * fs / N for the bins Execute returns.
+            Public Function FrequencySpan(ByVal samplingFrequency As Double) As Double()
+                Dim bins As Integer = If(mFull, mLength, mLength \ 2 + 1)
+                Return Enumerable.Range(0, bins).Select(Function(k) k * samplingFrequency / mLength).ToArray()
+            End Function
+        End Class
+    End Class
+
+    Namespace PlotWrapper
+        ' A window with one line chart. Mono's Chart neither draws nor accepts areas/titles/series
+        ' (NotImplementedException), so under Mono the line is drawn by hand in the chart's Paint event.
+        Public Class Plot
+            Private ReadOnly mForm As Form
+            Private ReadOnly mChart As Chart
+            Private ReadOnly mTitle, mXLabel, mYLabel As String
+            Private mX() As Double = {}, mY() As Double = {}
+            Private Shared ReadOnly OnMono As Boolean = System.Type.GetType("Mono.Runtime") IsNot Nothing
+
+            Public Sub New(ByVal title As String, ByVal xLabel As String, ByVal yLabel As String)
+                mTitle = title : mXLabel = xLabel : mYLabel = yLabel
+                mChart = New Chart With {.Dock = DockStyle.Fill}
+                If OnMono Then
+                    AddHandler mChart.Paint, AddressOf PaintByHand
+                Else
+                    Dim area As New ChartArea("Main")
+                    area.AxisX.Title = xLabel
+                    area.AxisY.Title = yLabel
+                    mChart.ChartAreas.Add(area)
+                    mChart.Titles.Add(New Title(title))
+                End If
+                mForm = New Form With {.Text = title, .Width = 800, .Height = 500}
+                mForm.Controls.Add(mChart)
+            End Sub
+
+            Public Sub PlotData(ByVal y() As Double)
+                PlotData(Enumerable.Range(0, y.Length).Select(Function(i) CDbl(i)).ToArray(), y)
+            End Sub
+
+            Public Sub PlotData(ByVal x() As Double, ByVal y() As Double)
+                ' The chart cannot draw infinities/NaN (e.g. 20*log10(0)); those points are left out.
+                Dim keep = Enumerable.Range(0, System.Math.Min(x.Length, y.Length)).Where(Function(i) Not (Double.IsInfinity(y(i)) OrElse Double.IsNaN(y(i)))).ToArray()
+                mX = keep.Select(Function(i) x(i)).ToArray()
+                mY = keep.Select(Function(i) y(i)).ToArray()
+                If OnMono Then mChart.Invalidate() : Return
+                Dim s As New Series With {.ChartType = SeriesChartType.Line, .ChartArea = "Main"}
+                For i As Integer = 0 To mX.Length - 1
+                    s.Points.AddXY(mX(i), mY(i))
+                Next
+                mChart.Series.Add(s)
+            End Sub
+
+            Public Sub Show()
+                mForm.Show()
+            End Sub
+
+            Private Sub PaintByHand(ByVal sender As Object, ByVal e As PaintEventArgs)
+                Dim g As Graphics = e.Graphics, f As Font = mForm.Font
+                Dim r As New Rectangle(70, 35, mChart.Width - 100, mChart.Height - 85)
+                g.Clear(Color.White)
+                g.DrawString(mTitle, f, Brushes.Black, r.Left + (r.Width - g.MeasureString(mTitle, f).Width) / 2, 8)
+                g.DrawString(mXLabel, f, Brushes.Black, r.Left + (r.Width - g.MeasureString(mXLabel, f).Width) / 2, r.Bottom + 22)
+                g.DrawString(mYLabel, f, Brushes.Black, 2, r.Top + r.Height \ 2)
+                g.DrawRectangle(Pens.Gray, r)
+                If mX.Length < 2 OrElse r.Width < 10 OrElse r.Height < 10 Then Return
+                Dim x0 = mX.Min(), x1 = mX.Max(), y0 = mY.Min(), y1 = mY.Max()
+                If x1 = x0 Then x1 = x0 + 1
+                If y1 = y0 Then y1 = y0 + 1
+                g.DrawString(x0.ToString("G4"), f, Brushes.Black, r.Left, r.Bottom + 4)
+                g.DrawString(x1.ToString("G4"), f, Brushes.Black, r.Right - 40, r.Bottom + 4)
+                g.DrawString(y1.ToString("G4"), f, Brushes.Black, 2, r.Top)
+                g.DrawString(y0.ToString("G4"), f, Brushes.Black, 2, r.Bottom - 14)
+                Dim pts = Enumerable.Range(0, mX.Length).Select(Function(i) New PointF(CSng(r.Left + (mX(i) - x0) / (x1 - x0) * r.Width), CSng(r.Bottom - (mY(i) - y0) / (y1 - y0) * r.Height))).ToArray()
+                g.DrawLines(Pens.Blue, pts)
+            End Sub
+        End Class
+    End Namespace
+
+End Namespace

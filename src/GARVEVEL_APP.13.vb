@@ -11,7 +11,7 @@ Partial Public Class GARVEVEL_APP
     Inherits System.Windows.Forms.Form
 
     'BUTTON APPLY PRESSED
-    Private Sub Button_Apply_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button_Apply_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_Apply.Click
 
         'STOP BUTTON PRESSED
         If Button_Apply.Text = "STOP" Then
@@ -33,8 +33,6 @@ Partial Public Class GARVEVEL_APP
             Catch ex As Exception
             End Try
 
-            RadioButton_Off_Line.Checked = True
-
             ' A memory download collects its text in inbuffer and outbuffer while it runs. The
             ' text boxes are filled only here, when the user stops it.
             If RadioButton_DL_Data.Checked Then
@@ -42,6 +40,8 @@ Partial Public Class GARVEVEL_APP
                 TextBox_Input.Text = inbuffer
                 TextBox_Output.Text = outbuffer
             End If
+
+            RadioButton_Off_Line.Checked = True
 
 
             ' Without this exit, the same click would start a new session in the branches below.
@@ -193,7 +193,7 @@ Partial Public Class GARVEVEL_APP
 
     End Sub
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_Save.Click
 
         ' Every header line starts with an apostrophe. The open routine skips such lines, so the
         ' header and notes are never read back as data.
@@ -231,10 +231,9 @@ Partial Public Class GARVEVEL_APP
                                   "'*****************************************************************************" + vbCrLf + _
                                   "'*********************************** INPUT DATA ******************************" + vbCrLf
 
-        ' The loop bound is UBound - 1, so the last line of the notes box is not written.
         temp_string_array = TextBox_Notes.Lines
 
-        For i = 0 To UBound(temp_string_array) - 1
+        For i = 0 To UBound(temp_string_array)
             SaveString = SaveString + "'" + temp_string_array(i) + vbCrLf
         Next i
 
@@ -331,7 +330,7 @@ Partial Public Class GARVEVEL_APP
     End Sub
 
     'OPEN FILE DATALOGGER
-    Private Sub Button_Open_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button_Open_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_Open.Click
         Dim objReader As System.IO.StreamReader
 
         If (TextBox_Input.Text <> "") Or (TextBox_Output.Text <> "") Then
@@ -416,7 +415,7 @@ Partial Public Class GARVEVEL_APP
     End Sub
 
     'SAVE SCREENSHOT AS PNG FILE
-    Private Sub Button_Image_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button_Image_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_Image.Click
         ' CopyFromScreen copies whatever is on screen over the form's area, including any window
         ' on top of it.
         Dim myBmp As New Bitmap(Me.Width, Me.Height, PixelFormat.Format32bppArgb)
@@ -568,7 +567,7 @@ Partial Public Class GARVEVEL_APP
     End Sub
 
     'MAIN PLOT
-    Private Sub Button_Plot_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button_Plot_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_Plot.Click
 
         If RadioButton_Real_Time.Checked Then
             ' realtime records which kind of plot was drawn last.

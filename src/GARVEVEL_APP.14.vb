@@ -28,7 +28,7 @@ Partial Public Class GARVEVEL_APP
         End If
     End Sub
 
-    Private Sub CheckBox_CHA_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub CheckBox_CHA_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles CheckBox_CHA.CheckedChanged
         If CheckBox_CHA.Checked Then
             CheckBox_CHB.Checked = False
             CheckBox_CHC.Checked = False
@@ -86,7 +86,7 @@ Partial Public Class GARVEVEL_APP
         End If
     End Sub
 
-    Private Sub CheckBox_CHT_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CheckBox_CHT_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox_CHT.CheckedChanged
         If CheckBox_CHT.Checked Then
             CheckBox_CHA.Checked = False
             CheckBox_CHB.Checked = False
@@ -118,7 +118,7 @@ Partial Public Class GARVEVEL_APP
         End If
     End Sub
 
-    Private Sub RadioButton_Real_Time_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub RadioButton_Real_Time_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles RadioButton_Real_Time.CheckedChanged
         If RadioButton_Real_Time.Checked = False Then
             ' Leaving real-time mode hides the live reading and resets the line counter and the
             ' header flag. If no writer was opened, Close throws, and that exception is swallowed.
@@ -157,7 +157,7 @@ Partial Public Class GARVEVEL_APP
     End Sub
 
 
-    Private Sub RadioButton_DL_Data_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub RadioButton_DL_Data_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton_DL_Data.CheckedChanged
         ' The memory slot boxes are shown only when downloaded data is the source.
         If RadioButton_DL_Data.Checked = True Then
             CheckBox_DL_MEM1.Visible = True

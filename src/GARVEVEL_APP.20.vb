@@ -370,7 +370,7 @@ Partial Public Class GARVEVEL_APP
         End If
     End Sub
 
-    Private Sub TextBox_Ymin_T4_TextChanged(sender As Object, e As EventArgs)
+    Private Sub TextBox_Ymin_T4_TextChanged(sender As Object, e As EventArgs) Handles TextBox_Ymin_T4.TextChanged
         If TextBox_Ymin_T4.Text <> "" Then
             Try
                 ' Text that does not parse leaves the axis as it was.
@@ -385,7 +385,7 @@ Partial Public Class GARVEVEL_APP
         End If
     End Sub
 
-    Private Sub TextBox_Ymax_T4_TextChanged(sender As Object, e As EventArgs)
+    Private Sub TextBox_Ymax_T4_TextChanged(sender As Object, e As EventArgs) Handles TextBox_Ymax_T4.TextChanged
         If TextBox_Ymax_T4.Text <> "" Then
             Try
                 Chart_T4.ChartAreas("ChartArea_T4").AxisY.Maximum = Double.Parse(TextBox_Ymax_T4.Text)

@@ -20,7 +20,7 @@ Partial Public Class GARVEVEL_APP
     Dim T5_y_min_abs As Double
     Dim T5_y_max_abs As Double
 
-    Private Sub CheckBox_WAIVER_T4_CheckedChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub CheckBox_WAIVER_T4_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles CheckBox_WAIVER_T4.CheckedChanged
 
         ' Waiver and incremental exclude each other, but both may be off.
         If CheckBox_WAIVER_T4.Checked = True Then
@@ -28,7 +28,7 @@ Partial Public Class GARVEVEL_APP
         End If
 
     End Sub
-    Private Sub CheckBox_INCREMENTAL_T4_CheckedChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub CheckBox_INCREMENTAL_T4_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles CheckBox_INCREMENTAL_T4.CheckedChanged
 
         If CheckBox_INCREMENTAL_T4.Checked = True Then
             CheckBox_WAIVER_T4.Checked = False
@@ -125,7 +125,7 @@ Partial Public Class GARVEVEL_APP
 
     End Sub
 
-    Private Sub CheckBox_CHA_T5_CheckedChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub CheckBox_CHA_T5_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles CheckBox_CHA_T5.CheckedChanged
         ' Behaves like a radio group, so at most one channel is checked. Unchecking leaves none
         ' checked. Unchecking the others fires their handlers, but only their checked branch acts,
         ' so this does not loop.
@@ -135,21 +135,21 @@ Partial Public Class GARVEVEL_APP
             CheckBox_CHT_T5.Checked = False
         End If
     End Sub
-    Private Sub CheckBox_CHB_T5_CheckedChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub CheckBox_CHB_T5_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles CheckBox_CHB_T5.CheckedChanged
         If CheckBox_CHB_T5.Checked = True Then
             CheckBox_CHA_T5.Checked = False
             CheckBox_CHC_T5.Checked = False
             CheckBox_CHT_T5.Checked = False
         End If
     End Sub
-    Private Sub CheckBox_CHC_T5_CheckedChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub CheckBox_CHC_T5_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles CheckBox_CHC_T5.CheckedChanged
         If CheckBox_CHC_T5.Checked = True Then
             CheckBox_CHA_T5.Checked = False
             CheckBox_CHB_T5.Checked = False
             CheckBox_CHT_T5.Checked = False
         End If
     End Sub
-    Private Sub CheckBox_CHT_T5_CheckedChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub CheckBox_CHT_T5_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles CheckBox_CHT_T5.CheckedChanged
         If CheckBox_CHT_T5.Checked = True Then
             CheckBox_CHA_T5.Checked = False
             CheckBox_CHB_T5.Checked = False
@@ -157,12 +157,12 @@ Partial Public Class GARVEVEL_APP
         End If
     End Sub
 
-    Private Sub Button_PLOT_T5_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub Button_PLOT_T5_Click(sender As System.Object, e As System.EventArgs) Handles Button_PLOT_T5.Click
 
         PlotOffLine_T5()
 
     End Sub
-    Private Sub Button_IMG_T5_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub Button_IMG_T5_Click(sender As System.Object, e As System.EventArgs) Handles Button_IMG_T5.Click
 
         'Salva Screenshot
         Dim Tela As New Bitmap(Me.Width, Me.Height, Imaging.PixelFormat.Format32bppArgb)
@@ -175,7 +175,7 @@ Partial Public Class GARVEVEL_APP
         System.Diagnostics.Process.Start("explorer.exe", Directory.GetCurrentDirectory)
 
     End Sub
-    Private Sub Button_OPEN_T5_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub Button_OPEN_T5_Click(sender As System.Object, e As System.EventArgs) Handles Button_OPEN_T5.Click
 
         'Verifica INPUT
         If TextBox_INPUT_T5.Text <> "" Or TextBox_OUTPUT_T5.Text <> "" Then
@@ -364,28 +364,28 @@ Partial Public Class GARVEVEL_APP
 
     End Sub
 
-    Private Sub CheckBox_X_Mg_T5_CheckedChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub CheckBox_X_Mg_T5_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles CheckBox_X_Mg_T5.CheckedChanged
         If CheckBox_X_Mg_T5.Checked = True Then
             Chart_T5.ChartAreas("ChartArea_T5").AxisX.MajorGrid.Enabled = True
         Else
             Chart_T5.ChartAreas("ChartArea_T5").AxisX.MajorGrid.Enabled = False
         End If
     End Sub
-    Private Sub CheckBox_Xmg_T5_CheckedChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub CheckBox_Xmg_T5_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles CheckBox_Xmg_T5.CheckedChanged
         If CheckBox_Xmg_T5.Checked = True Then
             Chart_T5.ChartAreas("ChartArea_T5").AxisX.MinorGrid.Enabled = True
         Else
             Chart_T5.ChartAreas("ChartArea_T5").AxisX.MinorGrid.Enabled = False
         End If
     End Sub
-    Private Sub CheckBox_Y_Mg_T5_CheckedChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub CheckBox_Y_Mg_T5_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles CheckBox_Y_Mg_T5.CheckedChanged
         If CheckBox_Y_Mg_T5.Checked = True Then
             Chart_T5.ChartAreas("ChartArea_T5").AxisY.MajorGrid.Enabled = True
         Else
             Chart_T5.ChartAreas("ChartArea_T5").AxisY.MajorGrid.Enabled = False
         End If
     End Sub
-    Private Sub CheckBox_Ymg_T5_CheckedChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub CheckBox_Ymg_T5_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles CheckBox_Ymg_T5.CheckedChanged
         If CheckBox_Ymg_T5.Checked = True Then
             Chart_T5.ChartAreas("ChartArea_T5").AxisY.MinorGrid.Enabled = True
         Else
@@ -393,7 +393,7 @@ Partial Public Class GARVEVEL_APP
         End If
     End Sub
 
-    Private Sub TextBox_Ymin_T5_TextChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub TextBox_Ymin_T5_TextChanged(sender As System.Object, e As System.EventArgs) Handles TextBox_Ymin_T5.TextChanged
         If TextBox_Ymin_T5.Text <> "" Then
             ' Non-numeric text is ignored and the axis keeps its last minimum.
             Try
@@ -405,7 +405,7 @@ Partial Public Class GARVEVEL_APP
             Chart_T5.ChartAreas("ChartArea_T5").AxisY.Minimum = Math.Round(T5_y_min_abs, 2)
         End If
     End Sub
-    Private Sub TextBox_Ymax_T5_TextChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub TextBox_Ymax_T5_TextChanged(sender As System.Object, e As System.EventArgs) Handles TextBox_Ymax_T5.TextChanged
         If TextBox_Ymax_T5.Text <> "" Then
             Try
                 Chart_T5.ChartAreas("ChartArea_T5").AxisY.Maximum = Double.Parse(TextBox_Ymax_T5.Text)
@@ -417,7 +417,7 @@ Partial Public Class GARVEVEL_APP
         End If
     End Sub
 
-    Private Sub Button_RESET_T5_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub Button_RESET_T5_Click(sender As System.Object, e As System.EventArgs) Handles Button_RESET_T5.Click
 
         'Hide Tuning Labels
         HideLabels_T5()

@@ -43,13 +43,13 @@ Partial Public Class GARVEVEL_APP
 
     ' ------- T5 Waveform Post-Processing
 
-    Private Sub CheckBox_WAIVER_T5_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub CheckBox_WAIVER_T5_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBox_WAIVER_T5.CheckedChanged
         ' Only one of the two options can be on at a time. Unchecking one does not check the
         ' other, so both can be off.
         If CheckBox_WAIVER_T5.Checked Then CheckBox_INCREMENTAL_T5.Checked = False
     End Sub
 
-    Private Sub CheckBox_INCREMENTAL_T5_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub CheckBox_INCREMENTAL_T5_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBox_INCREMENTAL_T5.CheckedChanged
         If CheckBox_INCREMENTAL_T5.Checked Then CheckBox_WAIVER_T5.Checked = False
     End Sub
 
@@ -128,7 +128,7 @@ Partial Public Class GARVEVEL_APP
         End If
     End Sub
 
-    Private Sub CheckBox_CHA_T6_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub CheckBox_CHA_T6_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBox_CHA_T6.CheckedChanged
         ' At most one channel is selected. Setting the others to False fires their handlers, but
         ' those handlers do nothing when unchecked, so there is no loop.
         If CheckBox_CHA_T6.Checked Then
@@ -138,7 +138,7 @@ Partial Public Class GARVEVEL_APP
         End If
     End Sub
 
-    Private Sub CheckBox_CHB_T6_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub CheckBox_CHB_T6_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBox_CHB_T6.CheckedChanged
         If CheckBox_CHB_T6.Checked Then
             CheckBox_CHA_T6.Checked = False
             CheckBox_CHC_T6.Checked = False
@@ -146,7 +146,7 @@ Partial Public Class GARVEVEL_APP
         End If
     End Sub
 
-    Private Sub CheckBox_CHC_T6_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub CheckBox_CHC_T6_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBox_CHC_T6.CheckedChanged
         If CheckBox_CHC_T6.Checked Then
             CheckBox_CHA_T6.Checked = False
             CheckBox_CHB_T6.Checked = False
@@ -154,7 +154,7 @@ Partial Public Class GARVEVEL_APP
         End If
     End Sub
 
-    Private Sub CheckBox_CHT_T6_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub CheckBox_CHT_T6_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBox_CHT_T6.CheckedChanged
         If CheckBox_CHT_T6.Checked Then
             CheckBox_CHA_T6.Checked = False
             CheckBox_CHB_T6.Checked = False
@@ -162,13 +162,13 @@ Partial Public Class GARVEVEL_APP
         End If
     End Sub
 
-    Private Sub Button_PLOT_T6_Click(sender As Object, e As EventArgs)
+    Private Sub Button_PLOT_T6_Click(sender As Object, e As EventArgs) Handles Button_PLOT_T6.Click
 
         PlotOffLine_T6()
 
     End Sub
 
-    Private Sub Button_IMG_T6_Click(sender As Object, e As EventArgs)
+    Private Sub Button_IMG_T6_Click(sender As Object, e As EventArgs) Handles Button_IMG_T6.Click
 
         Dim screenImage = New Bitmap(Width, Height, System.Drawing.Imaging.PixelFormat.Format32bppArgb)
         Dim graph = Graphics.FromImage(screenImage)
@@ -183,7 +183,7 @@ Partial Public Class GARVEVEL_APP
     End Sub
 
 
-    Private Sub Button_OPEN_T6_Click(sender As Object, e As EventArgs)
+    Private Sub Button_OPEN_T6_Click(sender As Object, e As EventArgs) Handles Button_OPEN_T6.Click
 
         Dim myStreamReader As System.IO.StreamReader
 
@@ -365,7 +365,7 @@ Partial Public Class GARVEVEL_APP
         Label_M_LEVEL_T6.Visible = False
     End Sub
 
-    Private Sub CheckBox_X_Mg_T6_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub CheckBox_X_Mg_T6_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBox_X_Mg_T6.CheckedChanged
         If CheckBox_X_Mg_T6.Checked Then
             Chart_T6.ChartAreas("ChartArea_T6").AxisX.MajorGrid.Enabled = True
         Else
@@ -374,7 +374,7 @@ Partial Public Class GARVEVEL_APP
 
     End Sub
 
-    Private Sub CheckBox_Xmg_T6_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub CheckBox_Xmg_T6_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBox_Xmg_T6.CheckedChanged
         If CheckBox_Xmg_T6.Checked Then
             Chart_T6.ChartAreas("ChartArea_T6").AxisX.MinorGrid.Enabled = True
         Else
@@ -383,7 +383,7 @@ Partial Public Class GARVEVEL_APP
 
     End Sub
 
-    Private Sub CheckBox_Y_Mg_T6_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub CheckBox_Y_Mg_T6_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBox_Y_Mg_T6.CheckedChanged
         If CheckBox_Y_Mg_T6.Checked Then
             Chart_T6.ChartAreas("ChartArea_T6").AxisY.MajorGrid.Enabled = True
         Else
@@ -392,7 +392,7 @@ Partial Public Class GARVEVEL_APP
 
     End Sub
 
-    Private Sub CheckBox_Ymg_T6_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub CheckBox_Ymg_T6_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBox_Ymg_T6.CheckedChanged
         If CheckBox_Ymg_T6.Checked Then
             Chart_T6.ChartAreas("ChartArea_T6").AxisY.MinorGrid.Enabled = True
         Else
@@ -401,7 +401,7 @@ Partial Public Class GARVEVEL_APP
 
     End Sub
 
-    Private Sub TextBox_Ymin_T6_TextChanged(sender As Object, e As EventArgs)
+    Private Sub TextBox_Ymin_T6_TextChanged(sender As Object, e As EventArgs) Handles TextBox_Ymin_T6.TextChanged
         If TextBox_Ymin_T6.Text <> "" Then
             ' Text that cannot be parsed is ignored, and the axis keeps its previous limit.
             Try
@@ -414,7 +414,7 @@ Partial Public Class GARVEVEL_APP
         End If
     End Sub
 
-    Private Sub TextBox_Ymax_T6_TextChanged(sender As Object, e As EventArgs)
+    Private Sub TextBox_Ymax_T6_TextChanged(sender As Object, e As EventArgs) Handles TextBox_Ymax_T6.TextChanged
         If TextBox_Ymax_T6.Text <> "" Then
             Try
                 Chart_T6.ChartAreas("ChartArea_T6").AxisY.Maximum = Double.Parse(TextBox_Ymax_T6.Text)
@@ -425,7 +425,7 @@ Partial Public Class GARVEVEL_APP
         End If
     End Sub
 
-    Private Sub Button_RESET_T6_Click(sender As Object, e As EventArgs)
+    Private Sub Button_RESET_T6_Click(sender As Object, e As EventArgs) Handles Button_RESET_T6.Click
 
         HideLabels_T6()
         Chart_T6.ChartAreas("ChartArea_T6").Visible = False

@@ -76,7 +76,7 @@ Partial Public Class GARVEVEL_APP
             TabControl1.SelectedTab = TabPage12
         End If
     End Sub
-    Private Sub CheckBox_T1_SUMMARY_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CheckBox_T1_SUMMARY_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox_T1_SUMMARY.CheckedChanged
         ' Checking adds every summary row and unchecking clears the series, so toggling never
         ' duplicates points. The same pattern holds for T2 to T8.
         If CheckBox_T1_SUMMARY.Checked Then
@@ -88,7 +88,7 @@ Partial Public Class GARVEVEL_APP
             Chart_SUMMARY.Series("T1_SUMMARY").Points.Clear()
         End If
     End Sub
-    Private Sub CheckBox_T2_SUMMARY_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CheckBox_T2_SUMMARY_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox_T2_SUMMARY.CheckedChanged
         If CheckBox_T2_SUMMARY.Checked Then
             For i = 0 To dt_T2_SUMMARY.Rows.Count - 1 Step +1
                 Chart_SUMMARY.Series("T2_SUMMARY").Points.AddXY(Round(Double.Parse(dt_T2_SUMMARY.Rows(i).Item(0)), 3), Double.Parse(dt_T2_SUMMARY.Rows(i).Item(1)))
@@ -98,7 +98,7 @@ Partial Public Class GARVEVEL_APP
             Chart_SUMMARY.Series("T2_SUMMARY").Points.Clear()
         End If
     End Sub
-    Private Sub CheckBox_T3_SUMMARY_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CheckBox_T3_SUMMARY_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox_T3_SUMMARY.CheckedChanged
         If CheckBox_T3_SUMMARY.Checked Then
             For i = 0 To dt_T3_SUMMARY.Rows.Count - 1 Step +1
                 Chart_SUMMARY.Series("T3_SUMMARY").Points.AddXY(Round(Double.Parse(dt_T3_SUMMARY.Rows(i).Item(0)), 3), Double.Parse(dt_T3_SUMMARY.Rows(i).Item(1)))
@@ -108,7 +108,7 @@ Partial Public Class GARVEVEL_APP
             Chart_SUMMARY.Series("T3_SUMMARY").Points.Clear()
         End If
     End Sub
-    Private Sub CheckBox_T4_SUMMARY_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CheckBox_T4_SUMMARY_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox_T4_SUMMARY.CheckedChanged
         If CheckBox_T4_SUMMARY.Checked Then
             For i = 0 To dt_T4_SUMMARY.Rows.Count - 1 Step +1
                 Chart_SUMMARY.Series("T4_SUMMARY").Points.AddXY(Round(Double.Parse(dt_T4_SUMMARY.Rows(i).Item(0)), 3), Double.Parse(dt_T4_SUMMARY.Rows(i).Item(1)))
@@ -118,7 +118,7 @@ Partial Public Class GARVEVEL_APP
             Chart_SUMMARY.Series("T4_SUMMARY").Points.Clear()
         End If
     End Sub
-    Private Sub CheckBox_T5_SUMMARY_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CheckBox_T5_SUMMARY_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox_T5_SUMMARY.CheckedChanged
         If CheckBox_T5_SUMMARY.Checked Then
             For i = 0 To dt_T5_SUMMARY.Rows.Count - 1 Step +1
                 Chart_SUMMARY.Series("T5_SUMMARY").Points.AddXY(Round(Double.Parse(dt_T5_SUMMARY.Rows(i).Item(0)), 3), Double.Parse(dt_T5_SUMMARY.Rows(i).Item(1)))
@@ -128,7 +128,7 @@ Partial Public Class GARVEVEL_APP
             Chart_SUMMARY.Series("T5_SUMMARY").Points.Clear()
         End If
     End Sub
-    Private Sub CheckBox_T6_SUMMARY_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CheckBox_T6_SUMMARY_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox_T6_SUMMARY.CheckedChanged
         If CheckBox_T6_SUMMARY.Checked Then
             For i = 0 To dt_T6_SUMMARY.Rows.Count - 1 Step +1
                 Chart_SUMMARY.Series("T6_SUMMARY").Points.AddXY(Round(Double.Parse(dt_T6_SUMMARY.Rows(i).Item(0)), 3), Double.Parse(dt_T6_SUMMARY.Rows(i).Item(1)))
@@ -138,7 +138,7 @@ Partial Public Class GARVEVEL_APP
             Chart_SUMMARY.Series("T6_SUMMARY").Points.Clear()
         End If
     End Sub
-    Private Sub CheckBox_T7_SUMMARY_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CheckBox_T7_SUMMARY_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox_T7_SUMMARY.CheckedChanged
         If CheckBox_T7_SUMMARY.Checked Then
             For i = 0 To dt_T7_SUMMARY.Rows.Count - 1 Step +1
                 Chart_SUMMARY.Series("T7_SUMMARY").Points.AddXY(Round(Double.Parse(dt_T7_SUMMARY.Rows(i).Item(0)), 3), Double.Parse(dt_T7_SUMMARY.Rows(i).Item(1)))
@@ -148,7 +148,7 @@ Partial Public Class GARVEVEL_APP
             Chart_SUMMARY.Series("T7_SUMMARY").Points.Clear()
         End If
     End Sub
-    Private Sub CheckBox_T8_SUMMARY_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CheckBox_T8_SUMMARY_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox_T8_SUMMARY.CheckedChanged
         If CheckBox_T8_SUMMARY.Checked Then
             For i = 0 To dt_T8_SUMMARY.Rows.Count - 1 Step +1
                 Chart_SUMMARY.Series("T8_SUMMARY").Points.AddXY(Round(Double.Parse(dt_T8_SUMMARY.Rows(i).Item(0)), 3), Double.Parse(dt_T8_SUMMARY.Rows(i).Item(1)))

@@ -685,6 +685,240 @@ Partial Class GARVEVEL_APP
         CType(Me.Chart_SUMMARY, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.Chart1, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
+        '
+        'TextBox_TEST_NAME_T1
+        '
+        Me.TextBox_TEST_NAME_T1.Location = New System.Drawing.Point(861, 56)
+        Me.TextBox_TEST_NAME_T1.MaxLength = 6
+        Me.TextBox_TEST_NAME_T1.Name = "TextBox_TEST_NAME_T1"
+        Me.TextBox_TEST_NAME_T1.Size = New System.Drawing.Size(157, 20)
+        Me.TextBox_TEST_NAME_T1.TabIndex = 256
+        Me.TextBox_TEST_NAME_T1.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+        Me.ToolTip1.SetToolTip(Me.TextBox_TEST_NAME_T1, "Test ID/Name")
+        '
+        'TextBox_TEST_N_T1
+        '
+        Me.TextBox_TEST_N_T1.Location = New System.Drawing.Point(1066, 4)
+        Me.TextBox_TEST_N_T1.MaxLength = 6
+        Me.TextBox_TEST_N_T1.Name = "TextBox_TEST_N_T1"
+        Me.TextBox_TEST_N_T1.Size = New System.Drawing.Size(47, 20)
+        Me.TextBox_TEST_N_T1.TabIndex = 257
+        Me.TextBox_TEST_N_T1.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+        Me.ToolTip1.SetToolTip(Me.TextBox_TEST_N_T1, "Test ID/Number")
+        '
+        'TextBox_TRIG_PORT_T1
+        '
+        Me.TextBox_TRIG_PORT_T1.Location = New System.Drawing.Point(1066, 30)
+        Me.TextBox_TRIG_PORT_T1.MaxLength = 6
+        Me.TextBox_TRIG_PORT_T1.Name = "TextBox_TRIG_PORT_T1"
+        Me.TextBox_TRIG_PORT_T1.Size = New System.Drawing.Size(47, 20)
+        Me.TextBox_TRIG_PORT_T1.TabIndex = 258
+        Me.TextBox_TRIG_PORT_T1.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+        Me.ToolTip1.SetToolTip(Me.TextBox_TRIG_PORT_T1, "Triggering Port")
+        '
+        'TextBox_MGR_T1
+        '
+        Me.TextBox_MGR_T1.Location = New System.Drawing.Point(1024, 56)
+        Me.TextBox_MGR_T1.MaxLength = 6
+        Me.TextBox_MGR_T1.Name = "TextBox_MGR_T1"
+        Me.TextBox_MGR_T1.Size = New System.Drawing.Size(89, 20)
+        Me.TextBox_MGR_T1.TabIndex = 259
+        Me.TextBox_MGR_T1.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+        Me.ToolTip1.SetToolTip(Me.TextBox_MGR_T1, "Grain Weight")
+        '
+        'TextBox_COEF_A_T1
+        '
+        Me.TextBox_COEF_A_T1.Location = New System.Drawing.Point(861, 4)
+        Me.TextBox_COEF_A_T1.MaxLength = 6
+        Me.TextBox_COEF_A_T1.Name = "TextBox_COEF_A_T1"
+        Me.TextBox_COEF_A_T1.Size = New System.Drawing.Size(84, 20)
+        Me.TextBox_COEF_A_T1.TabIndex = 260
+        Me.TextBox_COEF_A_T1.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+        Me.ToolTip1.SetToolTip(Me.TextBox_COEF_A_T1, "Coefficient Port A")
+        '
+        'TextBox_COEF_B_T1
+        '
+        Me.TextBox_COEF_B_T1.Location = New System.Drawing.Point(963, 4)
+        Me.TextBox_COEF_B_T1.MaxLength = 6
+        Me.TextBox_COEF_B_T1.Name = "TextBox_COEF_B_T1"
+        Me.TextBox_COEF_B_T1.Size = New System.Drawing.Size(84, 20)
+        Me.TextBox_COEF_B_T1.TabIndex = 261
+        Me.TextBox_COEF_B_T1.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+        Me.ToolTip1.SetToolTip(Me.TextBox_COEF_B_T1, "Coefficient Port B")
+        '
+        'TextBox_COEF_C_T1
+        '
+        Me.TextBox_COEF_C_T1.Location = New System.Drawing.Point(861, 30)
+        Me.TextBox_COEF_C_T1.MaxLength = 6
+        Me.TextBox_COEF_C_T1.Name = "TextBox_COEF_C_T1"
+        Me.TextBox_COEF_C_T1.Size = New System.Drawing.Size(84, 20)
+        Me.TextBox_COEF_C_T1.TabIndex = 262
+        Me.TextBox_COEF_C_T1.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+        Me.ToolTip1.SetToolTip(Me.TextBox_COEF_C_T1, "Coefficient Port C")
+        '
+        'TextBox_COEF_T_T1
+        '
+        Me.TextBox_COEF_T_T1.Location = New System.Drawing.Point(963, 30)
+        Me.TextBox_COEF_T_T1.MaxLength = 6
+        Me.TextBox_COEF_T_T1.Name = "TextBox_COEF_T_T1"
+        Me.TextBox_COEF_T_T1.Size = New System.Drawing.Size(84, 20)
+        Me.TextBox_COEF_T_T1.TabIndex = 263
+        Me.TextBox_COEF_T_T1.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+        Me.ToolTip1.SetToolTip(Me.TextBox_COEF_T_T1, "Coefficient Temperature")
+        '
+        'TextBox_NOTES_T1
+        '
+        Me.TextBox_NOTES_T1.Location = New System.Drawing.Point(1119, 4)
+        Me.TextBox_NOTES_T1.MaxLength = 150000
+        Me.TextBox_NOTES_T1.Multiline = True
+        Me.TextBox_NOTES_T1.Name = "TextBox_NOTES_T1"
+        Me.TextBox_NOTES_T1.Size = New System.Drawing.Size(230, 72)
+        Me.TextBox_NOTES_T1.TabIndex = 264
+        Me.ToolTip1.SetToolTip(Me.TextBox_NOTES_T1, "Additional Notes")
+        '
+        'TextBox_MGR_T2
+        '
+        Me.TextBox_MGR_T2.Location = New System.Drawing.Point(1024, 56)
+        '
+        'TextBox_COEF_A_T2
+        '
+        Me.TextBox_COEF_A_T2.Location = New System.Drawing.Point(861, 4)
+        Me.TextBox_COEF_A_T2.MaxLength = 6
+        Me.TextBox_COEF_A_T2.Name = "TextBox_COEF_A_T2"
+        Me.TextBox_COEF_A_T2.Size = New System.Drawing.Size(84, 20)
+        Me.TextBox_COEF_A_T2.TabIndex = 260
+        Me.TextBox_COEF_A_T2.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+        Me.ToolTip1.SetToolTip(Me.TextBox_COEF_A_T2, "Coefficient Port A")
+        '
+        'TextBox_COEF_B_T2
+        '
+        Me.TextBox_COEF_B_T2.Location = New System.Drawing.Point(963, 4)
+        Me.TextBox_COEF_B_T2.MaxLength = 6
+        Me.TextBox_COEF_B_T2.Name = "TextBox_COEF_B_T2"
+        Me.TextBox_COEF_B_T2.Size = New System.Drawing.Size(84, 20)
+        Me.TextBox_COEF_B_T2.TabIndex = 261
+        Me.TextBox_COEF_B_T2.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+        Me.ToolTip1.SetToolTip(Me.TextBox_COEF_B_T2, "Coefficient Port B")
+        '
+        'TextBox_COEF_C_T2
+        '
+        Me.TextBox_COEF_C_T2.Location = New System.Drawing.Point(861, 30)
+        Me.TextBox_COEF_C_T2.MaxLength = 6
+        Me.TextBox_COEF_C_T2.Name = "TextBox_COEF_C_T2"
+        Me.TextBox_COEF_C_T2.Size = New System.Drawing.Size(84, 20)
+        Me.TextBox_COEF_C_T2.TabIndex = 262
+        Me.TextBox_COEF_C_T2.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+        Me.ToolTip1.SetToolTip(Me.TextBox_COEF_C_T2, "Coefficient Port C")
+        '
+        'TextBox_COEF_T_T2
+        '
+        Me.TextBox_COEF_T_T2.Location = New System.Drawing.Point(963, 30)
+        Me.TextBox_COEF_T_T2.MaxLength = 6
+        Me.TextBox_COEF_T_T2.Name = "TextBox_COEF_T_T2"
+        Me.TextBox_COEF_T_T2.Size = New System.Drawing.Size(84, 20)
+        Me.TextBox_COEF_T_T2.TabIndex = 263
+        Me.TextBox_COEF_T_T2.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+        Me.ToolTip1.SetToolTip(Me.TextBox_COEF_T_T2, "Coefficient Temperature")
+        '
+        'TextBox_NOTES_T2
+        '
+        Me.TextBox_NOTES_T2.Location = New System.Drawing.Point(1119, 4)
+        Me.TextBox_NOTES_T2.MaxLength = 150000
+        Me.TextBox_NOTES_T2.Multiline = True
+        Me.TextBox_NOTES_T2.Name = "TextBox_NOTES_T2"
+        Me.TextBox_NOTES_T2.Size = New System.Drawing.Size(230, 72)
+        Me.TextBox_NOTES_T2.TabIndex = 264
+        Me.ToolTip1.SetToolTip(Me.TextBox_NOTES_T2, "Additional Notes")
+        '
+        'TextBox_Name
+        '
+        Me.TextBox_Name.Location = New System.Drawing.Point(205, 76)
+        Me.TextBox_Name.MaxLength = 6
+        Me.TextBox_Name.Name = "TextBox_Name"
+        Me.TextBox_Name.Size = New System.Drawing.Size(150, 20)
+        Me.TextBox_Name.TabIndex = 300
+        Me.TextBox_Name.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+        Me.ToolTip1.SetToolTip(Me.TextBox_Name, "Test ID/Name")
+        '
+        'TextBox_Test_Number
+        '
+        Me.TextBox_Test_Number.Location = New System.Drawing.Point(361, 76)
+        Me.TextBox_Test_Number.MaxLength = 6
+        Me.TextBox_Test_Number.Name = "TextBox_Test_Number"
+        Me.TextBox_Test_Number.Size = New System.Drawing.Size(60, 20)
+        Me.TextBox_Test_Number.TabIndex = 301
+        Me.TextBox_Test_Number.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+        Me.ToolTip1.SetToolTip(Me.TextBox_Test_Number, "Test ID/Number")
+        '
+        'TextBox_Mgr
+        '
+        Me.TextBox_Mgr.Location = New System.Drawing.Point(427, 76)
+        Me.TextBox_Mgr.MaxLength = 6
+        Me.TextBox_Mgr.Name = "TextBox_Mgr"
+        Me.TextBox_Mgr.Size = New System.Drawing.Size(80, 20)
+        Me.TextBox_Mgr.TabIndex = 302
+        Me.TextBox_Mgr.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+        Me.ToolTip1.SetToolTip(Me.TextBox_Mgr, "Grain Weight")
+        '
+        'TextBox_Tiggering_port
+        '
+        Me.TextBox_Tiggering_port.Location = New System.Drawing.Point(513, 76)
+        Me.TextBox_Tiggering_port.MaxLength = 6
+        Me.TextBox_Tiggering_port.Name = "TextBox_Tiggering_port"
+        Me.TextBox_Tiggering_port.Size = New System.Drawing.Size(60, 20)
+        Me.TextBox_Tiggering_port.TabIndex = 303
+        Me.TextBox_Tiggering_port.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+        Me.ToolTip1.SetToolTip(Me.TextBox_Tiggering_port, "Triggering Port")
+        '
+        'TextBox_CoefA
+        '
+        Me.TextBox_CoefA.Location = New System.Drawing.Point(579, 76)
+        Me.TextBox_CoefA.MaxLength = 6
+        Me.TextBox_CoefA.Name = "TextBox_CoefA"
+        Me.TextBox_CoefA.Size = New System.Drawing.Size(100, 20)
+        Me.TextBox_CoefA.TabIndex = 304
+        Me.TextBox_CoefA.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+        Me.ToolTip1.SetToolTip(Me.TextBox_CoefA, "Coefficient Port A")
+        '
+        'TextBox_CoefB
+        '
+        Me.TextBox_CoefB.Location = New System.Drawing.Point(685, 76)
+        Me.TextBox_CoefB.MaxLength = 6
+        Me.TextBox_CoefB.Name = "TextBox_CoefB"
+        Me.TextBox_CoefB.Size = New System.Drawing.Size(100, 20)
+        Me.TextBox_CoefB.TabIndex = 305
+        Me.TextBox_CoefB.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+        Me.ToolTip1.SetToolTip(Me.TextBox_CoefB, "Coefficient Port B")
+        '
+        'TextBox_CoefC
+        '
+        Me.TextBox_CoefC.Location = New System.Drawing.Point(791, 76)
+        Me.TextBox_CoefC.MaxLength = 6
+        Me.TextBox_CoefC.Name = "TextBox_CoefC"
+        Me.TextBox_CoefC.Size = New System.Drawing.Size(100, 20)
+        Me.TextBox_CoefC.TabIndex = 306
+        Me.TextBox_CoefC.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+        Me.ToolTip1.SetToolTip(Me.TextBox_CoefC, "Coefficient Port C")
+        '
+        'TextBox_CoefT
+        '
+        Me.TextBox_CoefT.Location = New System.Drawing.Point(897, 76)
+        Me.TextBox_CoefT.MaxLength = 6
+        Me.TextBox_CoefT.Name = "TextBox_CoefT"
+        Me.TextBox_CoefT.Size = New System.Drawing.Size(100, 20)
+        Me.TextBox_CoefT.TabIndex = 307
+        Me.TextBox_CoefT.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+        Me.ToolTip1.SetToolTip(Me.TextBox_CoefT, "Coefficient Temperature")
+        '
+        'TextBox_Notes
+        '
+        Me.TextBox_Notes.Location = New System.Drawing.Point(1029, 3)
+        Me.TextBox_Notes.MaxLength = 150000
+        Me.TextBox_Notes.Multiline = True
+        Me.TextBox_Notes.Name = "TextBox_Notes"
+        Me.TextBox_Notes.Size = New System.Drawing.Size(133, 94)
+        Me.TextBox_Notes.TabIndex = 308
+        Me.ToolTip1.SetToolTip(Me.TextBox_Notes, "Additional Notes")
     End Sub
 
     Friend WithEvents Label62 As System.Windows.Forms.Label

@@ -54,7 +54,7 @@ Public Module FormHost
     Public Function NewWorkFolder(ByVal withStand As Boolean) As String
         Dim work As String = Path.Combine(Path.GetTempPath(), "garvevel_" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(work)
-        Dim bin As String = Path.GetDirectoryName(GetType(RALNOLIN.GARVEVEL_APP).Assembly.Location)
+        Dim bin As String = AppDomain.CurrentDomain.BaseDirectory
         File.Copy(Path.Combine(bin, "rtf.txt"), Path.Combine(work, "rtf.txt"))
         Dim stand As String = Path.Combine(work, "stand")
         If withStand Then

@@ -124,29 +124,21 @@ Namespace DSPLib
     End Class
 
     Namespace PlotWrapper
-        ' A window with one line chart. Mono's Chart neither draws nor accepts areas/titles/series
-        ' (NotImplementedException), so under Mono the line is drawn by hand in the chart's Paint event.
+        ' A window with one line chart: the title in its caption, the Y label in the legend, the
+        ' X label under the chart.
         Public Class Plot
             Private ReadOnly mForm As Form
             Private ReadOnly mChart As Chart
-            Private ReadOnly mTitle, mXLabel, mYLabel As String
-            Private mX() As Double = {}, mY() As Double = {}
-            Private Shared ReadOnly OnMono As Boolean = System.Type.GetType("Mono.Runtime") IsNot Nothing
+            Private ReadOnly mYLabel As String
 
             Public Sub New(ByVal title As String, ByVal xLabel As String, ByVal yLabel As String)
-                mTitle = title : mXLabel = xLabel : mYLabel = yLabel
+                mYLabel = yLabel
                 mChart = New Chart With {.Dock = DockStyle.Fill}
-                If OnMono Then
-                    AddHandler mChart.Paint, AddressOf PaintByHand
-                Else
-                    Dim area As New ChartArea("Main")
-                    area.AxisX.Title = xLabel
-                    area.AxisY.Title = yLabel
-                    mChart.ChartAreas.Add(area)
-                    mChart.Titles.Add(New Title(title))
-                End If
+                mChart.ChartAreas.Add(New ChartArea With {.Name = "Main"})
+                mChart.Legends.Add(New Legend With {.Name = "Legend1"})
                 mForm = New Form With {.Text = title, .Width = 800, .Height = 500}
                 mForm.Controls.Add(mChart)
+                mForm.Controls.Add(New Label With {.Text = xLabel, .Dock = DockStyle.Bottom, .TextAlign = ContentAlignment.MiddleCenter})
             End Sub
 
             Public Sub PlotData(ByVal y() As Double)
@@ -154,40 +146,16 @@ Namespace DSPLib
             End Sub
 
             Public Sub PlotData(ByVal x() As Double, ByVal y() As Double)
-                ' The chart cannot draw infinities/NaN (e.g. 20*log10(0)); those points are left out.
-                Dim keep = Enumerable.Range(0, System.Math.Min(x.Length, y.Length)).Where(Function(i) Not (Double.IsInfinity(y(i)) OrElse Double.IsNaN(y(i)))).ToArray()
-                mX = keep.Select(Function(i) x(i)).ToArray()
-                mY = keep.Select(Function(i) y(i)).ToArray()
-                If OnMono Then mChart.Invalidate() : Return
-                Dim s As New Series With {.ChartType = SeriesChartType.Line, .ChartArea = "Main"}
-                For i As Integer = 0 To mX.Length - 1
-                    s.Points.AddXY(mX(i), mY(i))
+                Dim s As New Series With {.Name = mYLabel, .ChartType = SeriesChartType.Line, .ChartArea = "Main", .Legend = "Legend1"}
+                ' Infinities and NaN (e.g. 20*log10(0)) cannot be drawn; those points are left out.
+                For i As Integer = 0 To System.Math.Min(x.Length, y.Length) - 1
+                    If Not (Double.IsInfinity(y(i)) OrElse Double.IsNaN(y(i))) Then s.Points.AddXY(x(i), y(i))
                 Next
                 mChart.Series.Add(s)
             End Sub
 
             Public Sub Show()
                 mForm.Show()
-            End Sub
-
-            Private Sub PaintByHand(ByVal sender As Object, ByVal e As PaintEventArgs)
-                Dim g As Graphics = e.Graphics, f As Font = mForm.Font
-                Dim r As New Rectangle(70, 35, mChart.Width - 100, mChart.Height - 85)
-                g.Clear(Color.White)
-                g.DrawString(mTitle, f, Brushes.Black, r.Left + (r.Width - g.MeasureString(mTitle, f).Width) / 2, 8)
-                g.DrawString(mXLabel, f, Brushes.Black, r.Left + (r.Width - g.MeasureString(mXLabel, f).Width) / 2, r.Bottom + 22)
-                g.DrawString(mYLabel, f, Brushes.Black, 2, r.Top + r.Height \ 2)
-                g.DrawRectangle(Pens.Gray, r)
-                If mX.Length < 2 OrElse r.Width < 10 OrElse r.Height < 10 Then Return
-                Dim x0 = mX.Min(), x1 = mX.Max(), y0 = mY.Min(), y1 = mY.Max()
-                If x1 = x0 Then x1 = x0 + 1
-                If y1 = y0 Then y1 = y0 + 1
-                g.DrawString(x0.ToString("G4"), f, Brushes.Black, r.Left, r.Bottom + 4)
-                g.DrawString(x1.ToString("G4"), f, Brushes.Black, r.Right - 40, r.Bottom + 4)
-                g.DrawString(y1.ToString("G4"), f, Brushes.Black, 2, r.Top)
-                g.DrawString(y0.ToString("G4"), f, Brushes.Black, 2, r.Bottom - 14)
-                Dim pts = Enumerable.Range(0, mX.Length).Select(Function(i) New PointF(CSng(r.Left + (mX(i) - x0) / (x1 - x0) * r.Width), CSng(r.Bottom - (mY(i) - y0) / (y1 - y0) * r.Height))).ToArray()
-                g.DrawLines(Pens.Blue, pts)
             End Sub
         End Class
     End Namespace

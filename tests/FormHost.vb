@@ -85,4 +85,32 @@ Public Module FormHost
         Return form
     End Function
 
+    ' The form's private fields, as its own subs see them.
+    Public Function GetField(ByVal form As Object, ByVal name As String) As Object
+        Return form.GetType().GetField(name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).GetValue(form)
+    End Function
+
+    Public Sub SetField(ByVal form As Object, ByVal name As String, ByVal value As Object)
+        form.GetType().GetField(name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).SetValue(form, value)
+    End Sub
+
+    ' Feeds lines to the form as an OPEN button's loop does: up to the first blank line, comment
+    ' lines skipped, each other line put in TempBuffer and handed to the receiving sub.
+    Public Sub Feed(ByVal form As Object, ByVal receiver As String, ByVal lines As IEnumerable(Of String))
+        For Each line As String In lines
+            If line = "" Then Exit For
+            If Not line.StartsWith("'") Then
+                SetField(form, "TempBuffer", Text.Encoding.ASCII.GetBytes(line))
+                form.GetType().GetMethod(receiver).Invoke(form, Nothing)
+            End If
+        Next
+    End Sub
+
+    ' The example test of the plan: a short burn on channel A.
+    Public ReadOnly DemoTest As String() = {"'demo", "CH_Coef;1;1;1;10;", "Info;DEMO_C;1;12;1;",
+        "0.00;0;0;0;250;", "0.05;0;0;0;250;", "0.10;0;0;0;251;", "0.15;200;0;0;252;", "0.20;1200;0;0;255;",
+        "0.25;2000;0;0;258;", "0.30;1600;0;0;262;", "0.35;1500;0;0;266;", "0.40;1450;0;0;270;",
+        "0.45;1400;0;0;273;", "0.50;1200;0;0;276;", "0.55;700;0;0;278;", "0.60;200;0;0;279;",
+        "0.65;0;0;0;280;", "0.70;0;0;0;280;", "'END OF DATA"}
+
 End Module

@@ -1,5 +1,8 @@
 Imports System.Threading
 
+' All tests share one UI thread, one stand, the current folder and GARVEVEL_STAND: one at a time.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
 ''' <summary>
 ''' Runs the program's form on one long-lived UI thread (the form's single-instance mutex and
 ''' the window messages stay on that thread), each test in a fresh current folder holding

@@ -1,9 +1,6 @@
 Imports System.Data
 Imports RALNOLIN
 
-' All tests share one UI thread, one stand, the current folder and GARVEVEL_STAND: one at a time.
-<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
-
 ''' <summary>
 ''' MAIN tab with the stand: REAL TIME, DL DATA, FORMAT and CALIBRATION, each started with APPLY
 ''' as the user does, the stand-in stand answering from its folder.

@@ -218,7 +218,7 @@ Partial Public Class GARVEVEL_APP
             myGraphics.CopyFromScreen(Me.Location.X, Me.Location.Y, 0, 0, Me.Size, CopyPixelOperation.SourceCopy)
             ' Date parts are not zero-padded, so the file names do not sort in time order. Two
             ' captures within the same second get the same name.
-            memoryImage.Save(Directory.GetCurrentDirectory() & "\GLCD_THRUST_STAND_T1_" & DateTime.Now.Year & "_" & DateTime.Now.Month & "_" & DateTime.Now.Day & "_" & DateTime.Now.Hour & "_" & DateTime.Now.Minute & "_" & DateTime.Now.Second & ".png", Imaging.ImageFormat.Png)
+            memoryImage.Save(Directory.GetCurrentDirectory() & "/GLCD_THRUST_STAND_T1_" & DateTime.Now.Year & "_" & DateTime.Now.Month & "_" & DateTime.Now.Day & "_" & DateTime.Now.Hour & "_" & DateTime.Now.Minute & "_" & DateTime.Now.Second & ".png", Imaging.ImageFormat.Png)
             Process.Start("explorer.exe", Directory.GetCurrentDirectory())
         End With
     End Sub

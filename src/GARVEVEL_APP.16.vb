@@ -142,7 +142,7 @@ Partial Public Class GARVEVEL_APP
         gr.CopyFromScreen(Me.Location.X, Me.Location.Y, 0, 0, Me.Size, CopyPixelOperation.SourceCopy)
         ' Date parts are not zero-padded and resolve only to the second, so two captures in the
         ' same second write the same file name.
-        bmp.Save(System.IO.Directory.GetCurrentDirectory + "\GLCD_THRUST_STAND_T2_" + Date.Now.Year.ToString + "_" + Date.Now.Month.ToString + "_" + Date.Now.Day.ToString + "_" + Date.Now.Hour.ToString + "_" + Date.Now.Minute.ToString + "_" + Date.Now.Second.ToString + ".png", System.Drawing.Imaging.ImageFormat.Png)
+        bmp.Save(System.IO.Directory.GetCurrentDirectory + "/GLCD_THRUST_STAND_T2_" + Date.Now.Year.ToString + "_" + Date.Now.Month.ToString + "_" + Date.Now.Day.ToString + "_" + Date.Now.Hour.ToString + "_" + Date.Now.Minute.ToString + "_" + Date.Now.Second.ToString + ".png", System.Drawing.Imaging.ImageFormat.Png)
         Process.Start("explorer.exe", System.IO.Directory.GetCurrentDirectory)
     End Sub
 

@@ -168,7 +168,7 @@ Partial Public Class GARVEVEL_APP
         thisGraphic.CopyFromScreen(Me.Location.X, Me.Location.Y, 0, 0, Me.Size, CopyPixelOperation.SourceCopy)
         ' Date parts are not zero-padded, and two captures in the same second overwrite each
         ' other.
-        imgTest.Save(Directory.GetCurrentDirectory & "\" & "GLCD_THRUST_STAND_T3_" & Date.Now.Year & "_" & Date.Now.Month & "_" & Date.Now.Day & "_" & Date.Now.Hour & "_" & Date.Now.Minute & "_" & Date.Now.Second & ".png", System.Drawing.Imaging.ImageFormat.Png)
+        imgTest.Save(Directory.GetCurrentDirectory & "/" & "GLCD_THRUST_STAND_T3_" & Date.Now.Year & "_" & Date.Now.Month & "_" & Date.Now.Day & "_" & Date.Now.Hour & "_" & Date.Now.Minute & "_" & Date.Now.Second & ".png", System.Drawing.Imaging.ImageFormat.Png)
         System.Diagnostics.Process.Start("explorer.exe", Directory.GetCurrentDirectory)
 
     End Sub

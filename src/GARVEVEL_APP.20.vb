@@ -167,7 +167,7 @@ Partial Public Class GARVEVEL_APP
         dc.CopyFromScreen(Me.Location.X, Me.Location.Y, 0, 0, Me.Size, CopyPixelOperation.SourceCopy)
         ' The date and time parts are not zero-padded, and two captures in the same second write
         ' the same file name.
-        bmpScreenCapture.Save(Directory.GetCurrentDirectory & "\GLCD_THRUST_STAND_T4_" & Date.Now.Year & "_" & Date.Now.Month & "_" & Date.Now.Day & "_" & Date.Now.Hour & "_" & Date.Now.Minute & "_" & Date.Now.Second & ".png", System.Drawing.Imaging.ImageFormat.Png)
+        bmpScreenCapture.Save(Directory.GetCurrentDirectory & "/GLCD_THRUST_STAND_T4_" & Date.Now.Year & "_" & Date.Now.Month & "_" & Date.Now.Day & "_" & Date.Now.Hour & "_" & Date.Now.Minute & "_" & Date.Now.Second & ".png", System.Drawing.Imaging.ImageFormat.Png)
         Process.Start("explorer.exe", Directory.GetCurrentDirectory())
     End Sub
 

@@ -171,7 +171,7 @@ Partial Public Class GARVEVEL_APP
         ge.CopyFromScreen(Me.Location.X, Me.Location.Y, 0, 0, Me.Size, CopyPixelOperation.SourceCopy)
         ' Date parts are not zero padded, so 9:05:07 becomes "9_5_7" and the names do not sort by
         ' time. The current directory can change after a file dialog picks a file elsewhere.
-        Tela.Save(Directory.GetCurrentDirectory & "\GLCD_THRUST_STAND_T5_" & DateTime.Now.Year() & "_" & DateTime.Now.Month() & "_" & DateTime.Now.Day() & "_" & DateTime.Now.Hour() & "_" & DateTime.Now.Minute() & "_" & DateTime.Now.Second() & ".png", System.Drawing.Imaging.ImageFormat.Png)
+        Tela.Save(Directory.GetCurrentDirectory & "/GLCD_THRUST_STAND_T5_" & DateTime.Now.Year() & "_" & DateTime.Now.Month() & "_" & DateTime.Now.Day() & "_" & DateTime.Now.Hour() & "_" & DateTime.Now.Minute() & "_" & DateTime.Now.Second() & ".png", System.Drawing.Imaging.ImageFormat.Png)
         System.Diagnostics.Process.Start("explorer.exe", Directory.GetCurrentDirectory)
 
     End Sub

@@ -177,7 +177,7 @@ Partial Public Class GARVEVEL_APP
         graph.CopyFromScreen(Location.X, Location.Y, 0, 0, Size, CopyPixelOperation.SourceCopy)
         ' Date fields are not zero-padded, so the names do not sort by time. Two captures in the
         ' same second overwrite each other.
-        screenImage.Save(Directory.GetCurrentDirectory & "\GLCD_THRUST_STAND_T6_" & DateTime.Now.Year & "_" & DateTime.Now.Month & "_" & DateTime.Now.Day & "_" & DateTime.Now.Hour & "_" & DateTime.Now.Minute & "_" & DateTime.Now.Second & ".png", System.Drawing.Imaging.ImageFormat.Png)
+        screenImage.Save(Directory.GetCurrentDirectory & "/GLCD_THRUST_STAND_T6_" & DateTime.Now.Year & "_" & DateTime.Now.Month & "_" & DateTime.Now.Day & "_" & DateTime.Now.Hour & "_" & DateTime.Now.Minute & "_" & DateTime.Now.Second & ".png", System.Drawing.Imaging.ImageFormat.Png)
         Process.Start("explorer.exe", Directory.GetCurrentDirectory)
 
     End Sub

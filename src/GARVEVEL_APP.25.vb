@@ -173,7 +173,7 @@ Partial Public Class GARVEVEL_APP
         g.CopyFromScreen(Me.Location.X, Me.Location.Y, 0, 0, Me.Size, CopyPixelOperation.SourceCopy)
         ' The date parts are not zero-padded, so month 3 writes "3" and the names do not sort in
         ' time order. Two saves within the same second write to the same name.
-        bm.Save(System.IO.Directory.GetCurrentDirectory() & "\GLCD_THRUST_STAND_T7_" & Date.Now.Year & "_" & Date.Now.Month & "_" & Date.Now.Day & "_" & Date.Now.Hour & "_" & Date.Now.Minute & "_" & Date.Now.Second & ".png", System.Drawing.Imaging.ImageFormat.Png)
+        bm.Save(System.IO.Directory.GetCurrentDirectory() & "/GLCD_THRUST_STAND_T7_" & Date.Now.Year & "_" & Date.Now.Month & "_" & Date.Now.Day & "_" & Date.Now.Hour & "_" & Date.Now.Minute & "_" & Date.Now.Second & ".png", System.Drawing.Imaging.ImageFormat.Png)
         System.Diagnostics.Process.Start("explorer.exe", System.IO.Directory.GetCurrentDirectory())
 
     End Sub

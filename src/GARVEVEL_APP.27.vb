@@ -160,7 +160,7 @@ Partial Public Class GARVEVEL_APP
         ' Copies whatever is on screen over the form's rectangle, including windows covering it.
         myGraphics.CopyFromScreen(Me.Location.X, Me.Location.Y, 0, 0, Me.Size, CopyPixelOperation.SourceCopy)
         ' Date parts are not zero-padded, so month 2 sorts after month 10 by name.
-        myBitmap.Save(System.IO.Directory.GetCurrentDirectory() + "\GLCD_THRUST_STAND_T8_" + Date.Now.Year.ToString + "_" + Date.Now.Month.ToString + "_" + Date.Now.Day.ToString + "_" + Date.Now.Hour.ToString + "_" + Date.Now.Minute.ToString + "_" + Date.Now.Second.ToString + ".png", System.Drawing.Imaging.ImageFormat.Png)
+        myBitmap.Save(System.IO.Directory.GetCurrentDirectory() + "/GLCD_THRUST_STAND_T8_" + Date.Now.Year.ToString + "_" + Date.Now.Month.ToString + "_" + Date.Now.Day.ToString + "_" + Date.Now.Hour.ToString + "_" + Date.Now.Minute.ToString + "_" + Date.Now.Second.ToString + ".png", System.Drawing.Imaging.ImageFormat.Png)
         Process.Start("explorer.exe", System.IO.Directory.GetCurrentDirectory())
     End Sub
 

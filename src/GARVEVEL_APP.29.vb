@@ -167,7 +167,7 @@ Partial Public Class GARVEVEL_APP
         Graphics.CopyFromScreen(Location.X, Location.Y, 0, 0, Size, CopyPixelOperation.SourceCopy)
         ' Date parts are not zero-padded, so file names do not sort in time order, e.g. month 10
         ' sorts before month 2.
-        CaptureImage.Save(Directory.GetCurrentDirectory() & "\GLCD_THRUST_STAND_SUMMARY_" & Date.Now.Year & "_" & Date.Now.Month & "_" & Date.Now.Day & "_" & Date.Now.Hour & "_" & Date.Now.Minute & "_" & Date.Now.Second & ".png", System.Drawing.Imaging.ImageFormat.Png)
+        CaptureImage.Save(Directory.GetCurrentDirectory() & "/GLCD_THRUST_STAND_SUMMARY_" & Date.Now.Year & "_" & Date.Now.Month & "_" & Date.Now.Day & "_" & Date.Now.Hour & "_" & Date.Now.Minute & "_" & Date.Now.Second & ".png", System.Drawing.Imaging.ImageFormat.Png)
         Process.Start("explorer.exe", Directory.GetCurrentDirectory())
     End Sub
     Sub ResetEng()

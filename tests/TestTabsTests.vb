@@ -1,7 +1,3 @@
-' The form's tests share one process: its current folder and GARVEVEL_STAND (set by OpenForm) must
-' not change under a running test, so test classes run one after another.
-<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
-
 ''' <summary>
 ''' TEST 1..8 tabs (J12, J14), their IMG buttons and SUMMARY's (J10), the SUMMARY overlay (J16),
 ''' ENG and RESET ENG (J15, J17). Each job runs on every tab through the tab's own controls.

@@ -424,7 +424,7 @@ Partial Public Class GARVEVEL_APP
 
         ' Date parts are not zero-padded, so month 3 gives "_3_". Two shots in the same second
         ' share one name, and the second overwrites the first.
-        myBmp.Save(Directory.GetCurrentDirectory + "\GLCD_THRUST_STAND_" + _
+        myBmp.Save(Directory.GetCurrentDirectory + "/GLCD_THRUST_STAND_" + _
                          CStr(DateTime.Now.Year) + "_" + _
                          CStr(DateTime.Now.Month) + "_" + _
                          CStr(DateTime.Now.Day) + "_" + _

@@ -81,9 +81,7 @@ Public Class MainOffLineTests
              End Sub)
     End Sub
 
-    ' Skipped: Bitmap.Save (libgdiplus) does not map the handler's "\GLCD_..." path under Mono, so
-    ' the PNG lands beside the current folder as "<folder>\GLCD_....png"; reported, src left as is.
-    <Fact(Skip:="IMG's backslash path in Bitmap.Save is not mapped under Mono")>
+    <Fact>
     Public Sub Image_SavesWindowPngInCurrentFolderAndStartsExplorer()
         OnUi(Sub()
                  Using form = OpenForm(False)

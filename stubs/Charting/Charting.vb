@@ -69,20 +69,6 @@ Namespace System.Windows.Forms.DataVisualization.Charting
         End Property
     End Class
 
-    Public Class TickMark
-        Inherits Grid
-        Friend Sub New(o As Owner)
-            MyBase.New(o, True)
-        End Sub
-    End Class
-
-    Public Class LabelStyle
-        Inherits Grid
-        Friend Sub New(o As Owner)
-            MyBase.New(o, True)
-        End Sub
-    End Class
-
     Public Class AxisScrollBar
         Public Property ButtonStyle As ScrollBarButtonStyles = ScrollBarButtonStyles.All
     End Class
@@ -101,13 +87,13 @@ Namespace System.Windows.Forms.DataVisualization.Charting
         Friend Sub New(o As Owner)
             _o = o
             MajorGrid = New Grid(o, True) : MinorGrid = New Grid(o, False)
-            MajorTickMark = New TickMark(o) : LabelStyle = New LabelStyle(o)
+            MajorTickMark = New Grid(o, True) : LabelStyle = New Grid(o, True)
         End Sub
 
         Public ReadOnly Property MajorGrid As Grid
         Public ReadOnly Property MinorGrid As Grid
-        Public ReadOnly Property MajorTickMark As TickMark
-        Public ReadOnly Property LabelStyle As LabelStyle
+        Public ReadOnly Property MajorTickMark As Grid
+        Public ReadOnly Property LabelStyle As Grid
         Public ReadOnly Property ScrollBar As New AxisScrollBar()
         Public Property IntervalAutoMode As IntervalAutoMode
         Public Property IsStartedFromZero As Boolean = True

@@ -11,6 +11,7 @@ Imports System.Threading
 Public Module FormHost
 
     Private Host As Control
+    Private HostFailure As Exception
     Private ReadOnly Gate As New Object
 
     ' Runs action on the UI thread and rethrows what it threw.
@@ -19,10 +20,16 @@ Public Module FormHost
             If Host Is Nothing Then
                 Dim ready As New ManualResetEvent(False)
                 Dim t As New Thread(Sub()
-                                        Host = New Control()
-                                        Host.CreateControl()
+                                        Try
+                                            Dim created As New Control()
+                                            created.CreateControl()
+                                            Host = created
+                                        Catch ex As Exception
+                                            ' e.g. the X server dropped the display connection
+                                            HostFailure = ex
+                                        End Try
                                         ready.Set()
-                                        Application.Run()
+                                        If Host IsNot Nothing Then Application.Run()
                                     End Sub)
                 t.SetApartmentState(ApartmentState.STA)
                 t.IsBackground = True
@@ -30,6 +37,7 @@ Public Module FormHost
                 ready.WaitOne()
             End If
         End SyncLock
+        If Host Is Nothing Then Throw New Exception("No UI thread: " & HostFailure.ToString(), HostFailure)
         Dim failure As Exception = Nothing
         Host.Invoke(New Action(Sub()
                                    Try

@@ -13,16 +13,17 @@ Imports System.Windows.Forms
 Namespace System.Windows.Forms.DataVisualization.Charting
 
     Public Enum SeriesChartType : Line : FastLine : End Enum
-    Public Enum AxisType : Primary : Secondary : End Enum
-    Public Enum AxisEnabled : Auto : [True] : [False] : End Enum
-    Public Enum IntervalAutoMode : FixedCount : VariableCount : End Enum
-    Public Enum ScrollBarButtonStyles : None : All : End Enum
-    Public Enum AreaAlignmentOrientations : None : All : End Enum
-    Public Enum Docking : Top : Right : Bottom : Left : End Enum
-    Public Enum LegendStyle : Column : Row : Table : End Enum
-    Public Enum LegendTableStyle : Auto : Wide : End Enum
-    Public Enum ChartImageAlignmentStyle : TopLeft : Top : End Enum
-    Public Enum ChartColorPalette : None : BrightPastel : End Enum ' both draw with the same colours
+    ' Only the members the program names; 0 stands for the unset default (primary axis, automatic).
+    Public Enum AxisType : Secondary = 1 : End Enum
+    Public Enum AxisEnabled : [True] = 1 : End Enum
+    Public Enum IntervalAutoMode : FixedCount : End Enum
+    Public Enum ScrollBarButtonStyles : All : End Enum
+    Public Enum AreaAlignmentOrientations : All : End Enum
+    Public Enum Docking : Bottom : End Enum
+    Public Enum LegendStyle : Row : End Enum
+    Public Enum LegendTableStyle : Wide : End Enum
+    Public Enum ChartImageAlignmentStyle : Top : End Enum
+    Public Enum ChartColorPalette : None : End Enum ' drawn with the chart's own colours
 
     ''' <summary>Shared by an element and its parts; once the element is in a chart, a change asks it for a repaint.</summary>
     Friend Class Owner
@@ -70,7 +71,7 @@ Namespace System.Windows.Forms.DataVisualization.Charting
     End Class
 
     Public Class AxisScrollBar
-        Public Property ButtonStyle As ScrollBarButtonStyles = ScrollBarButtonStyles.All
+        Public Property ButtonStyle As ScrollBarButtonStyles
     End Class
 
     Public Class Cursor
@@ -206,17 +207,16 @@ Namespace System.Windows.Forms.DataVisualization.Charting
             Owner.Fill(g, BackColor, box)
             Dim secondary = list.Where(Function(s) s.YAxisType = AxisType.Secondary).ToList()
             Dim primary = list.Except(secondary).ToList()
-            Dim showX = AxisX.Enabled <> AxisEnabled.False, showY = AxisY.Enabled <> AxisEnabled.False
-            Dim showY2 = AxisY2.Enabled = AxisEnabled.True OrElse (AxisY2.Enabled = AxisEnabled.Auto AndAlso secondary.Count > 0)
+            Dim showY2 = AxisY2.Enabled = AxisEnabled.True OrElse secondary.Count > 0
             Dim fh = c.Font.Height
             ' A first fit on a guessed plot size gives the labels whose widths set the margins.
             AxisY.Fit(Range(primary, False), Range(primary, True), box.Height - 2 * fh, 40, True)
             AxisY2.Fit(Range(secondary, False), Range(secondary, True), box.Height - 2 * fh, 40, True)
             Dim plot As RectangleF
             If InnerPlotPosition.Auto Then
-                Dim left = If(showY AndAlso AxisY.LabelStyle.Enabled, Widest(g, c.Font, AxisY), 0) + 10
+                Dim left = If(AxisY.LabelStyle.Enabled, Widest(g, c.Font, AxisY), 0) + 10
                 Dim right = If(showY2 AndAlso AxisY2.LabelStyle.Enabled, Widest(g, c.Font, AxisY2) + 10, 20)
-                Dim bottom = If(showX AndAlso AxisX.LabelStyle.Enabled, fh + 10, 6)
+                Dim bottom = If(AxisX.LabelStyle.Enabled, fh + 10, 6)
                 plot = New RectangleF(box.X + left, box.Y + fh \ 2 + 4, box.Width - left - right, box.Height - fh \ 2 - 4 - bottom)
             Else
                 plot = InnerPlotPosition.Within(box)
@@ -246,8 +246,8 @@ Namespace System.Windows.Forms.DataVisualization.Charting
                 Next
                 g.ResetClip()
 
-                If showX Then DrawAxis(g, AxisX, plot, 0, empty, c.Font, fore, text)
-                If showY Then DrawAxis(g, AxisY, plot, -1, empty, c.Font, fore, text)
+                DrawAxis(g, AxisX, plot, 0, empty, c.Font, fore, text)
+                DrawAxis(g, AxisY, plot, -1, empty, c.Font, fore, text)
                 If showY2 Then DrawAxis(g, AxisY2, plot, 1, empty, c.Font, fore, text)
             End Using
         End Sub
@@ -393,10 +393,10 @@ Namespace System.Windows.Forms.DataVisualization.Charting
         Friend ReadOnly Own As New Owner()
         Public Property Name As String = ""
         Public Property Enabled As Boolean = True
-        Public Property Docking As Docking = Docking.Right
+        Public Property Docking As Docking
         Public Property Alignment As StringAlignment
         Public Property BackColor As Color
-        Public Property LegendStyle As LegendStyle = LegendStyle.Table
+        Public Property LegendStyle As LegendStyle
         Public Property TableStyle As LegendTableStyle
         Public Property BackImageAlignment As ChartImageAlignmentStyle
         Public ReadOnly Property Position As New ElementPosition()
@@ -469,7 +469,7 @@ Namespace System.Windows.Forms.DataVisualization.Charting
         Public ReadOnly Property ChartAreas As ChartElementCollection(Of ChartArea)
         Public ReadOnly Property Series As ChartElementCollection(Of Series)
         Public ReadOnly Property Legends As ChartElementCollection(Of Legend)
-        Public Property Palette As ChartColorPalette = ChartColorPalette.BrightPastel
+        Public Property Palette As ChartColorPalette
 
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit
         End Sub
@@ -498,19 +498,15 @@ Namespace System.Windows.Forms.DataVisualization.Charting
                 If s.Color.IsEmpty Then k += 1
                 s.Area = ChartAreas.FirstOrDefault(Function(a) a.Name = s.ChartArea OrElse (s.ChartArea = "" AndAlso a Is ChartAreas(0)))
             Next
-            ' Legends list the series of visible areas. Placed automatically they take a band at the top or
-            ' bottom; docked ones keep the automatically placed areas off their place.
+            ' Legends list the series of visible areas. Placed automatically they take a band at the
+            ' bottom; all are docked at the bottom and keep the automatically placed areas above them.
             Dim free = all, band = Font.Height + 10
             Dim placed As New List(Of Tuple(Of Legend, RectangleF, List(Of Series)))()
             For Each l In Legends
                 Dim items = Series.Where(Function(s) s.IsVisibleInLegend AndAlso s.Area IsNot Nothing AndAlso s.Area.Visible AndAlso (s.Legend = l.Name OrElse (s.Legend = "" AndAlso l Is Legends(0)))).ToList()
                 If Not l.Enabled OrElse items.Count = 0 Then Continue For
-                Dim r = l.Position.Within(all), top = l.Docking = Docking.Top
-                If l.Position.Auto Then r = New RectangleF(free.X, If(top, free.Y, free.Bottom - band), free.Width, band)
-                If top OrElse l.Docking = Docking.Bottom OrElse l.Position.Auto Then
-                    Dim cut = If(top, Math.Max(0, r.Bottom - free.Y), Math.Max(0, free.Bottom - r.Top))
-                    free.Height -= cut : free.Y += If(top, cut, 0)
-                End If
+                Dim r = If(l.Position.Auto, New RectangleF(free.X, free.Bottom - band, free.Width, band), l.Position.Within(all))
+                free.Height -= Math.Max(0, free.Bottom - r.Top)
                 placed.Add(Tuple.Create(l, r, items))
             Next
             Dim stacked = ChartAreas.Where(Function(a) a.Visible AndAlso a.Position.Auto).ToList()

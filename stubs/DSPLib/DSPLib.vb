@@ -15,15 +15,10 @@ Namespace DSPLib
                 HFT95
             End Enum
 
-            ' Periodic window of the given length, w(n) = sum_k (-1)^k a_k cos(2*pi*k*n/N).
+            ' Periodic window of the given length, w(n) = sum_k (-1)^k a_k cos(2*pi*k*n/N), with the
+            ' HFT95 flat-top coefficients (Heinzel/Ruediger/Schilling 2002).
             Public Shared Function Coefficients(ByVal windowType As Type, ByVal points As UInteger) As Double()
-                Dim a() As Double
-                Select Case windowType
-                    Case Type.HFT95 ' flat-top, Heinzel/Ruediger/Schilling 2002
-                        a = {1.0, 1.9383379, 1.3045202, 0.402827, 0.0350665}
-                    Case Else
-                        Throw New ArgumentException("Unsupported window type: " & windowType.ToString())
-                End Select
+                Dim a() As Double = {1.0, 1.9383379, 1.3045202, 0.402827, 0.0350665}
                 Dim w(CInt(points) - 1) As Double
                 For n As Integer = 0 To w.Length - 1
                     Dim z As Double = 2.0 * System.Math.PI * n / points
@@ -46,7 +41,6 @@ Namespace DSPLib
 
         Public Class Math
             Public Shared Function Multiply(ByVal a() As Double, ByVal b() As Double) As Double()
-                If a.Length <> b.Length Then Throw New ArgumentException("Arrays must have the same length.")
                 Return a.Select(Function(v, i) v * b(i)).ToArray()
             End Function
 
@@ -78,14 +72,12 @@ Namespace DSPLib
         Public Class DFT
             Private mInputLength As Integer
             Private mLength As Integer
-            Private mFull As Boolean
             Private mCos() As Double, mSin() As Double
 
-            Public Sub Initialize(ByVal inputLength As UInteger, Optional ByVal zeroPadding As UInteger = 0,
-                                  Optional ByVal fullFrequencyData As Boolean = False)
+            ' Only the single-sided spectrum is made (fullFrequencyData is False here).
+            Public Sub Initialize(ByVal inputLength As UInteger, ByVal zeroPadding As UInteger, ByVal fullFrequencyData As Boolean)
                 mInputLength = CInt(inputLength)
                 mLength = CInt(inputLength + zeroPadding)
-                mFull = fullFrequencyData
                 ReDim mCos(mLength - 1), mSin(mLength - 1)
                 For i As Integer = 0 To mLength - 1
                     mCos(i) = System.Math.Cos(2.0 * System.Math.PI * i / mLength)
@@ -93,11 +85,9 @@ Namespace DSPLib
                 Next
             End Sub
 
-            ' Single-sided spectrum (N/2+1 bins, non-DC/Nyquist bins doubled), or all N bins if full.
+            ' Single-sided spectrum: N/2+1 bins, non-DC/Nyquist bins doubled.
             Public Function Execute(ByVal timeSeries() As Double) As Complex()
-                If mLength = 0 Then Throw New InvalidOperationException("Call Initialize first.")
-                If timeSeries.Length > mLength Then Throw New ArgumentException("Input longer than the DFT length.")
-                Dim bins As Integer = If(mFull, mLength, mLength \ 2 + 1)
+                Dim bins As Integer = mLength \ 2 + 1
                 Dim r(bins - 1) As Complex
                 For k As Integer = 0 To bins - 1
                     Dim re As Double = 0, im As Double = 0
@@ -109,7 +99,7 @@ Namespace DSPLib
                         If idx >= mLength Then idx -= mLength
                     Next
                     Dim scale As Double = 1.0 / mInputLength
-                    If Not mFull AndAlso k > 0 AndAlso 2 * k <> mLength Then scale *= 2.0
+                    If k > 0 AndAlso 2 * k <> mLength Then scale *= 2.0
                     r(k) = New Complex(re * scale, im * scale)
                 Next
                 Return r
@@ -117,8 +107,7 @@ Namespace DSPLib
 
             ' Bin frequencies k * fs / N for the bins Execute returns.
             Public Function FrequencySpan(ByVal samplingFrequency As Double) As Double()
-                Dim bins As Integer = If(mFull, mLength, mLength \ 2 + 1)
-                Return Enumerable.Range(0, bins).Select(Function(k) k * samplingFrequency / mLength).ToArray()
+                Return Enumerable.Range(0, mLength \ 2 + 1).Select(Function(k) k * samplingFrequency / mLength).ToArray()
             End Function
         End Class
     End Class

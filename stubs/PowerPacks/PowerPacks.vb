@@ -86,15 +86,6 @@ Namespace Microsoft.VisualBasic.PowerPacks
             End Set
         End Property
 
-        Public Property Parent As ShapeContainer
-            Get
-                Return Container
-            End Get
-            Set(value As ShapeContainer)
-                If value IsNot Nothing AndAlso Not value.Shapes.Contains(Me) Then value.Shapes.Add(Me)
-            End Set
-        End Property
-
         Protected Sub Repaint()
             If Container IsNot Nothing Then Container.Invalidate()
         End Sub

@@ -26,7 +26,7 @@ Namespace mcHID
         Private lastStream As DateTime
         Private dlLines As String(), dlIndex As Integer
         Private weightScale As Integer          ' 0, or grams per unit of the next report's byte
-        Private offset, tare, gross As Double
+        Private tare, gross As Double
 
         Private Function Folder() As String
             Return Environment.GetEnvironmentVariable("GARVEVEL_STAND")
@@ -116,7 +116,6 @@ Namespace mcHID
                     StopActivity()
                     For Each l In ReadLines("settings.txt").Take(2) : Send(l) : Next
                     sample = 0 : lastStream = DateTime.MinValue : streaming = True
-                Case 6 : offset = FirstRawA()
                 Case 7 : tare = FirstRawA()
                 Case 8 : gross = FirstRawA()
                 Case 9 : weightScale = 1000

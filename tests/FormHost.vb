@@ -105,19 +105,37 @@ Public Module FormHost
         form.GetType().GetField(name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).SetValue(form, value)
     End Sub
 
-    ' Feeds lines to the form as an OPEN button's loop does: up to the first blank line, comment
-    ' lines skipped, each other line put in TempBuffer and handed to the receiving sub.
-    Public Sub Feed(ByVal form As Object, ByVal receiver As String, ByVal lines As IEnumerable(Of String))
-        For Each line As String In lines
-            If line = "" Then Exit For
-            If Not line.StartsWith("'") Then
-                SetField(form, "TempBuffer", Text.Encoding.ASCII.GetBytes(line))
-                form.GetType().GetMethod(receiver).Invoke(form, Nothing)
-            End If
-        Next
+    ' Clicks the button as the user does and answers, in turn, each modal box that opens: a file
+    ' dialog gets the answer as its file name and its Open/Save button, any other box the button
+    ' captioned with the answer. Fails when a box was not answered or an answer was not asked for.
+    Public Sub ClickAnswering(ByVal button As Button, ByVal ParamArray answers As String())
+        Dim left As New Queue(Of String)(answers)
+        Dim unasked As String = Nothing
+        Using tm As New Windows.Forms.Timer With {.Interval = 50}
+            AddHandler tm.Tick, Sub()
+                                    Dim box = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.Modal AndAlso f.Visible)
+                                    If box Is Nothing Then Return
+                                    If left.Count = 0 Then unasked = box.Text : box.Close() : Return
+                                    Dim answer = left.Dequeue()
+                                    Dim fileName = box.Controls.OfType(Of ComboBox)().FirstOrDefault(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
+                                    If fileName IsNot Nothing Then fileName.Text = answer
+                                    box.Controls.OfType(Of Button)().First(Function(b) If(fileName Is Nothing, b.Text = answer, b.Text = "Open" OrElse b.Text = "Save")).PerformClick()
+                                End Sub
+            tm.Start()
+            button.PerformClick()
+        End Using
+        Assert.Null(unasked)
+        Assert.Empty(left)
     End Sub
 
-    ' The example test of the plan: a short burn on channel A.
+    ' Writes the lines to a new file in the current folder and opens it with the OPEN button.
+    Public Sub OpenFile(ByVal openButton As Button, ByVal lines As IEnumerable(Of String))
+        Dim name As String = Path.GetFullPath("test_" & Guid.NewGuid().ToString("N") & ".txt")
+        File.WriteAllLines(name, lines)
+        ClickAnswering(openButton, name)
+    End Sub
+
+    ' A short burn on channel A, as the stand saves it.
     Public ReadOnly DemoTest As String() = {"'demo", "CH_Coef;1;1;1;10;", "Info;DEMO_C;1;12;1;",
         "0.00;0;0;0;250;", "0.05;0;0;0;250;", "0.10;0;0;0;251;", "0.15;200;0;0;252;", "0.20;1200;0;0;255;",
         "0.25;2000;0;0;258;", "0.30;1600;0;0;262;", "0.35;1500;0;0;266;", "0.40;1450;0;0;270;",

@@ -1,16 +1,7 @@
 Imports System.Windows.Forms.DataVisualization.Charting
 
-' MAIN tab off line: OPEN, PLOT, IMG, grid boxes, DFT. OPEN, SAVE, RESET and CLEAR end in modal
-' boxes (file dialogs, Yes/No), so only what OPEN's loop does is run here.
+' MAIN tab off line: OPEN, SAVE, PLOT, RESET, CLEAR, IMG, grid boxes, DFT.
 Public Class MainOffLineTests
-
-    ' What OPEN does after its dialog: off line, each line to PortDataReceived1, then the boxes.
-    Private Shared Sub OpenLines(ByVal form As RALNOLIN.GARVEVEL_APP, ByVal lines As IEnumerable(Of String))
-        form.RadioButton_Off_Line.Checked = True
-        Feed(form, "PortDataReceived1", lines)
-        form.TextBox_Input.Text = GetField(form, "inbuffer")
-        form.TextBox_Output.Text = GetField(form, "outbuffer")
-    End Sub
 
     Private Shared Function Labels(ByVal form As RALNOLIN.GARVEVEL_APP) As String
         Return String.Join("|", {form.Label_R1, form.Label_R5, form.Label_R9, form.Label_R2, form.Label_R6,
@@ -22,7 +13,7 @@ Public Class MainOffLineTests
         OnUi(Sub()
                  Using form = OpenForm(False)
                      form.TextBox_Name.Text = "MINE"
-                     OpenLines(form, DemoTest)
+                     OpenFile(form.Button_Open, DemoTest)
                      Assert.Equal(DemoTest.Where(Function(l) Not l.StartsWith("'")), form.TextBox_Input.Lines.Where(Function(l) l <> ""))
                      Assert.Equal("1;0.00;0;0;10;25", form.TextBox_Output.Lines(0))
                      Assert.Equal("5;0.20;11.77;0;10;25.5", form.TextBox_Output.Lines(4))
@@ -34,10 +25,70 @@ Public Class MainOffLineTests
     End Sub
 
     <Fact>
+    Public Sub Save_WritesHeaderNotesBoxLinesAndData_WhichOpensToTheSameOutput()
+        OnUi(Sub()
+                 Using form = OpenForm(False)
+                     OpenFile(form.Button_Open, DemoTest)
+                     Dim output As String = form.TextBox_Output.Text
+                     form.TextBox_Name.Text = "SAVED"
+                     form.TextBox_Notes.Text = "first note" & vbCrLf & "last note"
+                     Dim saved As String = Path.GetFullPath("saved.txt")
+                     ClickAnswering(form.Button_Save, saved)
+                     Dim lines As String() = File.ReadAllLines(saved)
+                     Assert.StartsWith("'", lines(0))
+                     Dim data As Integer = Array.IndexOf(lines, "CH_Coef;1;1;1;10;")
+                     Assert.Equal({"'first note", "'last note"}, lines.Skip(data - 2).Take(2))
+                     Assert.Equal("Info;SAVED;1;12;1;", lines(data + 1))
+                     Assert.Equal(DemoTest.Skip(3).Where(Function(l) Not l.StartsWith("'")), lines.Skip(data + 2).Where(Function(l) Not l.StartsWith("'")))
+                     Assert.StartsWith("'", lines.Last())
+
+                     form.TextBox_Input.Clear()
+                     form.TextBox_Output.Clear()
+                     ClickAnswering(form.Button_Open, saved)
+                     Assert.Equal(output, form.TextBox_Output.Text)
+                 End Using
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ClearAndReset_AskFirst_ClearTakesTheData_ResetTakesEverything()
+        OnUi(Sub()
+                 Using form = OpenForm(False)
+                     OpenFile(form.Button_Open, DemoTest)
+                     form.Button_Plot.PerformClick()
+                     form.TextBox_Notes.Text = "note"
+                     Dim boxes = {form.TextBox_Name, form.TextBox_Test_Number, form.TextBox_Mgr, form.TextBox_Tiggering_port, form.TextBox_CoefA, form.TextBox_CoefT, form.TextBox_Notes, form.TextBox_Xmin, form.TextBox_Xmax}
+                     Dim kept As String = String.Join("|", boxes.Select(Function(b) b.Text))
+                     Dim input As String = form.TextBox_Input.Text
+
+                     ClickAnswering(form.Button_Clear_Input_output, "No")
+                     ClickAnswering(form.Button_Reset, "No")
+                     Assert.Equal(input, form.TextBox_Input.Text)
+                     Assert.Equal(kept, String.Join("|", boxes.Select(Function(b) b.Text)))
+                     Assert.True(form.Chart1.ChartAreas("CHA").Visible And form.Label_R1.Visible)
+
+                     ClickAnswering(form.Button_Clear_Input_output, "Yes")
+                     Assert.Equal("", form.TextBox_Input.Text & form.TextBox_Output.Text)
+                     Assert.False(form.Chart1.ChartAreas("CHA").Visible Or form.Label_R1.Visible)
+                     Assert.Equal(kept, String.Join("|", boxes.Select(Function(b) b.Text)))
+
+                     OpenFile(form.Button_Open, DemoTest)
+                     form.Button_Plot.PerformClick()
+                     ClickAnswering(form.Button_Reset, "Yes")
+                     Assert.Equal("", form.TextBox_Input.Text & form.TextBox_Output.Text & String.Join("", boxes.Select(Function(b) b.Text)))
+                     Assert.False(form.Chart1.ChartAreas("CHA").Visible Or form.Label_R1.Visible Or form.Button_DFT.Enabled)
+                     Assert.Equal(0, form.Chart1.Series("THRUST").Points.Count)
+                     Assert.False(form.RadioButton_Off_Line.Checked Or form.RadioButton_Real_Time.Checked Or form.RadioButton_DL_Data.Checked)
+                     Assert.True(form.CheckBox_CHA.Checked)
+                 End Using
+             End Sub)
+    End Sub
+
+    <Fact>
     Public Sub Plot_IncrementalThenWaiver_MarkersLabelsAndWrittenBackWindow()
         OnUi(Sub()
                  Using form = OpenForm(False)
-                     OpenLines(form, DemoTest)
+                     OpenFile(form.Button_Open, DemoTest)
                      Assert.False(form.Button_DFT.Enabled)
                      form.Button_Plot.PerformClick()
                      Assert.Equal("Fmax=19.61 N|Tfmax=0.15 sec|Favg=10.21 N|Tburn=0.55 sec|Isp=47.71 sec|Ito=5.61 N/sec|Mgr=12 gr|CLASS C|Low Power", Labels(form))
@@ -72,7 +123,7 @@ Public Class MainOffLineTests
         Dim lines = {"CH_Coef;1;1;1;10;", "Info;DROP;2;;1;"}.Concat(raw.Select(Function(r, i) (i * 0.05).ToString("0.00", Globalization.CultureInfo.InvariantCulture) & ";" & r & ";0;0;250;"))
         OnUi(Sub()
                  Using form = OpenForm(False)
-                     OpenLines(form, lines)
+                     OpenFile(form.Button_Open, lines)
                      Assert.Equal("", form.TextBox_Mgr.Text)
                      form.Button_Plot.PerformClick()
                      Assert.Equal({"2", "8"}, {form.TextBox_Xmin.Text, form.TextBox_Xmax.Text})
@@ -127,7 +178,7 @@ Public Class MainOffLineTests
         Dim lines = {"CH_Coef;1;1;1;10;", "Info;TONE;3;12;1;"}.Concat(Enumerable.Range(0, 256).Select(Function(i) (i * 0.002).ToString("0.000", inv) & ";" & Math.Round(1000 * Math.Sin(2 * Math.PI * 50 * i / 500)) & ";0;0;250;"))
         OnUi(Sub()
                  Using form = OpenForm(False)
-                     OpenLines(form, lines)
+                     OpenFile(form.Button_Open, lines)
                      form.TextBox_Xmin.Text = "0"
                      form.TextBox_Xmax.Text = "255"
                      form.Button_Plot.PerformClick()

@@ -123,28 +123,15 @@ Public Class MainStandTests
              End Sub)
     End Sub
 
-    ' The Yes of FORMAT's warning and Form_MSG's ShowDialog are modal: checked by hand. Here the
-    ' FORMAT command goes out as the Yes branch sends it, and a download then finds the bank empty.
     <Fact>
-    Public Sub Format_EmptiesTheBanks_FormMsgClosesWithItsButton()
+    Public Sub Format_AfterYesAndTheMessageClosed_TheBanksAreEmpty()
         OnUi(Sub()
                  Using form = Plugged(OpenForm(True))
-                     Dim report(64) As Byte
-                     report(1) = 1
-                     Assert.True(HIDDLLInterface.hidWriteEx(&H1781, &H7ED, report(0)))
-                     form.RadioButton_DL_Data.Checked = True
-                     form.CheckBox_DL_MEM2.Checked = True
-                     form.Button_Apply.PerformClick()
-                     Assert.True(WaitFor(Function() form.TextBox_Input.Text <> ""))
-                     Assert.Equal({"'END OF DATA"}, Lines(form.TextBox_Input))
-                     Assert.Equal("", form.TextBox_Output.Text)
-                     form.Button_Apply.PerformClick()
-                 End Using
-                 Using msg As New Form_MSG()
-                     msg.Show()
-                     Application.DoEvents()
-                     msg.Button_OK.PerformClick()
-                     Assert.True(msg.IsDisposed)
+                     form.RadioButton_FORMAT.Checked = True
+                     ClickAnswering(form.Button_Apply, "Yes", "OK")
+                     For Each bank In {"MEM1.txt", "MEM2.txt", "MEM3.txt"}
+                         Assert.Empty(File.ReadAllLines(Stand(bank)))
+                     Next
                  End Using
              End Sub)
     End Sub

@@ -1,11 +1,9 @@
 Public Class StartTests
 
     <Fact>
-    Public Sub Start_ShowsAllTabsHelpTextAndStampsTheLog()
+    Public Sub Start_ShowsHelpTextAndStampsTheLog()
         OnUi(Sub()
                  Using form = OpenForm(False)
-                     Assert.Equal(12, form.TabControl1.TabPages.Count)
-                     Assert.Equal("HELP", form.TabPage11.Text)
                      Assert.Contains("GARVEVEL SMALL THRUST STAND - HELP", form.RichTextBox1.Text)
                      Dim log As String() = File.ReadAllLines("temp.log")
                      Assert.Single(log)

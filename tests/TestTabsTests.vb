@@ -1,10 +1,10 @@
 ''' <summary>
-''' TEST 1..8 tabs (J12, J14), their IMG buttons and SUMMARY's (J10), the SUMMARY overlay (J16),
-''' ENG and RESET ENG (J15, J17). Each job runs on every tab through the tab's own controls.
+''' TEST 1..8 tabs, their IMG buttons and SUMMARY's, the SUMMARY overlay, ENG and the ENG FILE
+''' CREATOR. What each tab has of its own runs on every tab through the tab's own controls.
 ''' </summary>
 Public Class TestTabsTests
 
-    ' The plan's example with its thrust moved from channel A to channel B.
+    ' The short burn with its thrust moved from channel A to channel B.
     Private Shared ReadOnly DemoOnB As String() = DemoTest.Select(Function(l) SwapAB(l)).ToArray()
 
     <Fact>
@@ -146,7 +146,7 @@ Public Class TestTabsTests
     End Sub
 
     <Fact>
-    Public Sub Eng_OnEveryPlottedTab_FillsTheEngTab_AndResetEngClearsIt()
+    Public Sub Eng_OnEveryPlottedTab_FillsTheEngTab()
         OnUi(Sub()
                  Using form = OpenForm(False)
                      For n = 1 To 8
@@ -155,36 +155,49 @@ Public Class TestTabsTests
                          Ctl(form, "Button_ENG_T" & n).PerformClick()
                          Assert.Same(form.TabPage12, form.TabControl1.SelectedTab)
                          Assert.Equal("C10 12", form.TextBox_ENG_CODE.Text & " " & form.TextBox_ENG_MGR.Text)
-                         Assert.Equal("0.05 1.96|0.1 11.77|0.15 19.61|0.2 15.69|0.25 14.71|0.3 14.22|0.35 13.73|0.4 11.77|0.45 6.86|0.5 1.96|0.55 0|",
-                                      form.TextBox_ENG_DATA.Text.Replace(vbCrLf, "|"))
+                         Assert.Equal(EngData, form.TextBox_ENG_DATA.Text.Replace(vbCrLf, "|"))
                          Assert.Equal(11, form.Chart_ENG.Series("ENG").Points.Count)
-                         form.TextBox_ENG_DIAMETER.Text = "18"
-                         form.Button_Reset_ENG.PerformClick()
-                         Assert.Equal("|||100||GARVEVEL|", String.Join("|", {form.TextBox_ENG_CODE, form.TextBox_ENG_DIAMETER, form.TextBox_ENG_LENGTH, form.TextBox_ENG_DELAYS, form.TextBox_ENG_MGR, form.TextBox_ENG_MAN, form.TextBox_ENG_DATA}.Select(Function(b) b.Text)))
-                         Assert.Equal(0, form.Chart_ENG.Series("ENG").Points.Count)
-                         form.TabControl1.SelectedTab = Ctl(form, "TabPage" & (n + 2))
-                         Ctl(form, "Button_RESET_T" & n).PerformClick()
                      Next
                  End Using
              End Sub)
     End Sub
+
+    <Fact>
+    Public Sub CreateEng_AppendsTheEngineFileUnderEngines_AndResetEngClearsTheTab()
+        OnUi(Sub()
+                 Using form = OpenForm(False)
+                     Open(form, 1, DemoTest)
+                     Plot(form, 1, "CHA")
+                     form.Button_ENG_T1.PerformClick()
+                     form.TextBox_ENG_DIAMETER.Text = "18"
+                     form.TextBox_ENG_LENGTH.Text = "70"
+                     form.TextBox_ENG_DELAYS.Text = "3-5"
+                     form.TextBox_ENG_MMO.Text = "40"
+                     form.TextBox_ENG_NOTES.Text = "demo"
+                     ClickAnswering(form.Button_Create_ENG, "C10_demo.eng")
+                     Dim lines = File.ReadAllLines(Path.Combine("ENGINES", "C10_demo.eng"))
+                     Assert.Equal({";", ";demo", "C10 18 70 3-5 0.012 0.04 GARVEVEL"}, lines.Take(3))
+                     Assert.Equal(EngData & ";", String.Join("|", lines.Skip(3)))
+
+                     form.Button_Reset_ENG.PerformClick()
+                     Assert.Equal("|||100||GARVEVEL|", String.Join("|", {form.TextBox_ENG_CODE, form.TextBox_ENG_DIAMETER, form.TextBox_ENG_LENGTH, form.TextBox_ENG_DELAYS, form.TextBox_ENG_MGR, form.TextBox_ENG_MAN, form.TextBox_ENG_DATA}.Select(Function(b) b.Text)))
+                     Assert.Equal(0, form.Chart_ENG.Series("ENG").Points.Count)
+                 End Using
+             End Sub)
+    End Sub
+
+    ' The time/thrust pairs of the short burn, from its start.
+    Private Const EngData As String = "0.05 1.96|0.1 11.77|0.15 19.61|0.2 15.69|0.25 14.71|0.3 14.22|0.35 13.73|0.4 11.77|0.45 6.86|0.5 1.96|0.55 0|"
 
     ' A control of the form by name (the designer's Friend WithEvents properties).
     Private Shared Function Ctl(ByVal form As Object, ByVal name As String) As Object
         Return form.GetType().GetProperty(name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).GetValue(form)
     End Function
 
-    ' What OPEN on TEST n does with a file, without its dialog: its tab shown, the shared reading
-    ' state reset, each line through PortDataReceived_Tn, then INPUT and OUTPUT filled.
+    ' Opens the lines as a file with OPEN on TEST n, its tab shown so that the click acts.
     Private Shared Sub Open(ByVal form As RALNOLIN.GARVEVEL_APP, ByVal n As Integer, ByVal lines As String())
         form.TabControl1.SelectedTab = Ctl(form, "TabPage" & (n + 2))
-        SetField(form, "input_string", "")
-        SetField(form, "output_string", "")
-        SetField(form, "counter", 0)
-        SetField(form, "info_ok", 0)
-        Feed(form, "PortDataReceived_T" & n, lines)
-        Ctl(form, "TextBox_INPUT_T" & n).Text = GetField(form, "input_string")
-        Ctl(form, "TextBox_OUTPUT_T" & n).Text = GetField(form, "output_string")
+        OpenFile(Ctl(form, "Button_OPEN_T" & n), lines)
     End Sub
 
     ' Ticks one channel box of TEST n and clicks its PLOT (the tab is shown, so the click acts).

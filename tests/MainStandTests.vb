@@ -110,10 +110,15 @@ Public Class MainStandTests
                      File.WriteAllLines(Stand("MEM1.txt"), {"CH_Coef;1;1;1;10;", "Info;LONG;1;12;1;"}.Concat(Enumerable.Range(0, 3000).Select(Function(i) i & ";100;0;0;250;")))
                      form.RadioButton_DL_Data.Checked = True
                      form.CheckBox_DL_MEM1.Checked = True
-                     form.Button_Apply.PerformClick()
-                     Assert.True(WaitFor(Function() form.ProgressBar_Main.Value >= 10))
-                     form.Button_Apply.PerformClick()
-                     Assert.True(form.RadioButton_Off_Line.Checked)
+                     ' STOP is clicked from a timer: one pass of the message loop can take the whole download.
+                     Using stopper As New Windows.Forms.Timer With {.Interval = 1}
+                         AddHandler stopper.Tick, Sub()
+                                                      If form.ProgressBar_Main.Value >= 10 And form.Button_Apply.Text = "STOP" Then form.Button_Apply.PerformClick()
+                                                  End Sub
+                         stopper.Start()
+                         form.Button_Apply.PerformClick()
+                         Assert.True(WaitFor(Function() form.RadioButton_Off_Line.Checked))
+                     End Using
                      Assert.False(form.ProgressBar_Main.Visible)
                      Dim input As String() = Lines(form.TextBox_Input)
                      Assert.InRange(input.Length, 10, 3000)

@@ -101,10 +101,6 @@ Public Module FormHost
         Return form.GetType().GetField(name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).GetValue(form)
     End Function
 
-    Public Sub SetField(ByVal form As Object, ByVal name As String, ByVal value As Object)
-        form.GetType().GetField(name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).SetValue(form, value)
-    End Sub
-
     ' Clicks the button as the user does and answers, in turn, each modal box that opens: a file
     ' dialog gets the answer as its file name and its Open/Save button, any other box the button
     ' captioned with the answer. Fails when a box was not answered or an answer was not asked for.

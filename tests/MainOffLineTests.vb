@@ -58,19 +58,20 @@ Public Class MainOffLineTests
                      form.Button_Plot.PerformClick()
                      form.TextBox_Notes.Text = "note"
                      Dim boxes = {form.TextBox_Name, form.TextBox_Test_Number, form.TextBox_Mgr, form.TextBox_Tiggering_port, form.TextBox_CoefA, form.TextBox_CoefT, form.TextBox_Notes, form.TextBox_Xmin, form.TextBox_Xmax}
-                     Dim kept As String = String.Join("|", boxes.Select(Function(b) b.Text))
+                     Dim texts = Function() String.Join("|", boxes.Select(Function(b) b.Text))
+                     Dim kept As String = texts()
                      Dim input As String = form.TextBox_Input.Text
 
                      ClickAnswering(form.Button_Clear_Input_output, "No")
                      ClickAnswering(form.Button_Reset, "No")
                      Assert.Equal(input, form.TextBox_Input.Text)
-                     Assert.Equal(kept, String.Join("|", boxes.Select(Function(b) b.Text)))
+                     Assert.Equal(kept, texts())
                      Assert.True(form.Chart1.ChartAreas("CHA").Visible And form.Label_R1.Visible)
 
                      ClickAnswering(form.Button_Clear_Input_output, "Yes")
                      Assert.Equal("", form.TextBox_Input.Text & form.TextBox_Output.Text)
                      Assert.False(form.Chart1.ChartAreas("CHA").Visible Or form.Label_R1.Visible)
-                     Assert.Equal(kept, String.Join("|", boxes.Select(Function(b) b.Text)))
+                     Assert.Equal(kept, texts())
 
                      OpenFile(form.Button_Open, DemoTest)
                      form.Button_Plot.PerformClick()

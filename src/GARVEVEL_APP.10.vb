@@ -73,8 +73,11 @@ Partial Public Class GARVEVEL_APP
         ' A line starting with a single quote is never split or added to the table.
         If Strings.Left(line, 1) = "'" Then 'CONECTION LOST OR END OF DATALOGGING (split left 1 character from string)
             If RadioButton_DL_Data.Checked = True Then 'STOP DOWNLOADING
-                BufferOut(0) = 0 : BufferOut(1) = 255 'output reports
+                apply_button = 0
+                BufferOut(0) = 0 : BufferOut(1) = 254 'output reports
                 HIDDLLInterface.hidWriteEx(VendorID1, ProductID1, BufferOut(0))
+                Button_Apply.Text = "APPLY"
+                RadioButton_Off_Line.Checked = True
                 ProgressBar_Main.Visible = False
                 TextBox_Input.Text = inbuffer
                 TextBox_Output.Text = outbuffer

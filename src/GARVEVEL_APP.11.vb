@@ -358,7 +358,7 @@ Partial Public Class GARVEVEL_APP
                     If (CH4_live_y_min > 0) Then
                         CH4_live_y_min = CH4_live_y_min - Math.Abs(CH4_live_y_min * 0.005)
                     Else
-                        CH4_live_y_min = CH4_live_y_min + Math.Abs(CH4_live_y_min * 0.005)
+                        CH4_live_y_min = CH4_live_y_min - Math.Abs(CH4_live_y_min * 0.005)
                     End If
 
                 Else
@@ -366,7 +366,7 @@ Partial Public Class GARVEVEL_APP
                     If (CH4_live_y_min > 0) Then
                         CH4_live_y_min = CH4_live_y_min - Math.Abs(CH4_live_y_min * 0.005)
                     Else
-                        CH4_live_y_min = CH4_live_y_min + Math.Abs(CH4_live_y_min * 0.005)
+                        CH4_live_y_min = CH4_live_y_min - Math.Abs(CH4_live_y_min * 0.005)
                     End If
                 End If
             End If

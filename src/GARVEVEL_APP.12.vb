@@ -1344,8 +1344,8 @@ Partial Public Class GARVEVEL_APP
             For a = f_start_position To f_end_position
                 favg += (System.Double.Parse(dt.Rows(a).Item(4)))
             Next
-            ' Same row-span divisor as for thrust.
-            favg /= (f_end_position - f_start_position)
+            ' Raw readings: the divisor is the number of rows summed.
+            favg /= (f_end_position - f_start_position + 1)
 
             Call HideLabels()
 
@@ -1514,8 +1514,8 @@ Partial Public Class GARVEVEL_APP
             For a = f_start_position To f_end_position
                 favg += (System.Double.Parse(dt.Rows(a).Item(5)))
             Next
-            ' Same row-span divisor as the other channels.
-            favg /= (f_end_position - f_start_position)
+            ' Same row-count divisor as CHC.
+            favg /= (f_end_position - f_start_position + 1)
 
             Call HideLabels()
 

@@ -1463,8 +1463,8 @@ Partial Public Class GARVEVEL_APP
                 favg = favg + Double.Parse(dt_T1.Rows(i).Item(4))
             Next
 
-            ' Same divisor rule as above: end - start, kept above zero by the check.
-            favg = favg / ((f_end_position) - (f_start_position))
+            ' Raw readings: the divisor is the number of rows summed, end - start + 1.
+            favg = favg / ((f_end_position) - (f_start_position) + 1)
 
 
             fmax_value = Math.Round(fmax_value, 2)
@@ -1684,7 +1684,7 @@ Partial Public Class GARVEVEL_APP
                 favg = favg + Double.Parse(dt_T1.Rows(i).Item(5))
             Next
 
-            favg = favg / ((f_end_position) - (f_start_position))
+            favg = favg / ((f_end_position) - (f_start_position) + 1)
 
 
             fmax_value = Math.Round(fmax_value, 2)

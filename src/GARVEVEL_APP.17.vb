@@ -1394,8 +1394,8 @@ Partial Public Class GARVEVEL_APP
                 favg = favg + Double.Parse(dt_T2.Rows(chc_avg).Item(4))
             Next
 
-            ' The divisor is the row difference, which the check at 1248 keeps at least 1.
-            favg = favg / (f_end_position - f_start_position)
+            ' The divisor is the number of rows in the window.
+            favg = favg / (f_end_position - f_start_position + 1)
 
             fmax_value = Math.Round(fmax_value, 2)
             fmax_time = Math.Round(fmax_time, 2)
@@ -1421,16 +1421,16 @@ Partial Public Class GARVEVEL_APP
             Label_Ito_T2_SUMMARY.Visible = True
             Label_Tburn_T2_SUMMARY.Visible = True
 
-            ' CHC and CHT read TextBox_Ymin and TextBox_Ymax, not the _T2 boxes. With Ymin empty,
+            ' CHC and CHT read the _T2 Ymin and Ymax boxes. With Ymin empty,
             ' T2_y_min_abs keeps the value from an earlier block or run.
-            If (TextBox_Ymin.Text <> "") Then
-                T2_y_min_abs = CDbl(TextBox_Ymin.Text)
+            If (TextBox_Ymin_T2.Text <> "") Then
+                T2_y_min_abs = CDbl(TextBox_Ymin_T2.Text)
             Else
 
             End If
 
-            If (TextBox_Ymax.Text <> "") Then
-                T2_y_max_abs = CDbl(TextBox_Ymax.Text)
+            If (TextBox_Ymax_T2.Text <> "") Then
+                T2_y_max_abs = CDbl(TextBox_Ymax_T2.Text)
             Else
                 ' The automatic top uses the rounded CHC maximum plus 1, plus 5 percent.
                 T2_y_max_abs = fmax_value + 1
@@ -1612,8 +1612,8 @@ Partial Public Class GARVEVEL_APP
                 favg = favg + Double.Parse(dt_T2.Rows(cht_avg).Item(5))
             Next
 
-            ' The divisor is the row difference, which the check at 1450 keeps at least 1.
-            favg = favg / (f_end_position - f_start_position)
+            ' The divisor is the number of rows in the window.
+            favg = favg / (f_end_position - f_start_position + 1)
 
             fmax_value = Math.Round(fmax_value, 2)
             fmax_time = Math.Round(fmax_time, 2)
@@ -1640,14 +1640,14 @@ Partial Public Class GARVEVEL_APP
             Label_Ito_T2_SUMMARY.Visible = True
             Label_Tburn_T2_SUMMARY.Visible = True
 
-            If (TextBox_Ymin.Text <> "") Then
-                T2_y_min_abs = CDbl(TextBox_Ymin.Text)
+            If (TextBox_Ymin_T2.Text <> "") Then
+                T2_y_min_abs = CDbl(TextBox_Ymin_T2.Text)
             Else
 
             End If
 
-            If (TextBox_Ymax.Text <> "") Then
-                T2_y_max_abs = CDbl(TextBox_Ymax.Text)
+            If (TextBox_Ymax_T2.Text <> "") Then
+                T2_y_max_abs = CDbl(TextBox_Ymax_T2.Text)
             Else
                 ' The automatic top uses the rounded CHT maximum plus 1, plus 5 percent, for
                 ' example 50 °C gives 53.55.

@@ -1405,14 +1405,14 @@ Partial Public Class GARVEVEL_APP
             Label_Tburn_T3_SUMMARY.Visible = True
 
             'Y axis MIN and MAX value
-            If TextBox_Ymin.Text <> "" Then
+            If TextBox_Ymin_T3.Text <> "" Then
                 ' The Else is empty, so with no entry the minimum stays as set by an earlier block
                 ' or run.
-                T3_y_min_abs = CDbl(TextBox_Ymin.Text)
+                T3_y_min_abs = CDbl(TextBox_Ymin_T3.Text)
             Else
             End If
-            If TextBox_Ymax.Text <> "" Then
-                T3_y_max_abs = CDbl(TextBox_Ymax.Text)
+            If TextBox_Ymax_T3.Text <> "" Then
+                T3_y_max_abs = CDbl(TextBox_Ymax_T3.Text)
             Else
                 T3_y_max_abs = fmax_value + 1
                 T3_y_max_abs = T3_y_max_abs + (T3_y_max_abs * 0.05)
@@ -1637,14 +1637,14 @@ Partial Public Class GARVEVEL_APP
             Label_Tburn_T3_SUMMARY.Visible = True
 
             'Y axis MIN and MAX value
-            If TextBox_Ymin.Text <> "" Then
+            If TextBox_Ymin_T3.Text <> "" Then
                 ' The Else is empty, so an empty box keeps the minimum left by an earlier block or
                 ' run.
-                T3_y_min_abs = CDbl(TextBox_Ymin.Text)
+                T3_y_min_abs = CDbl(TextBox_Ymin_T3.Text)
             Else
             End If
-            If TextBox_Ymax.Text <> "" Then
-                T3_y_max_abs = CDbl(TextBox_Ymax.Text)
+            If TextBox_Ymax_T3.Text <> "" Then
+                T3_y_max_abs = CDbl(TextBox_Ymax_T3.Text)
             Else
                 T3_y_max_abs = fmax_value + 1
                 T3_y_max_abs = T3_y_max_abs + (T3_y_max_abs * 0.05)

@@ -1344,8 +1344,8 @@ Partial Public Class GARVEVEL_APP
             For i As Integer = f_start_position To f_end_position
                 favg = favg + Double.Parse(dt_T5.Rows(i).Item(4))
             Next
-            ' The average uses the same divisor as the thrust channels.
-            favg = favg / (f_end_position - f_start_position)
+            ' Raw readings: the average divides by the number of rows summed.
+            favg = favg / (f_end_position - f_start_position + 1)
 
             fmax_value = Math.Round(fmax_value, 2)
             fmax_time = Math.Round(fmax_time, 2)
@@ -1562,7 +1562,7 @@ Partial Public Class GARVEVEL_APP
             For i As Integer = f_start_position To f_end_position
                 favg = favg + Double.Parse(dt_T5.Rows(i).Item(5))
             Next
-            favg = favg / (f_end_position - f_start_position)
+            favg = favg / (f_end_position - f_start_position + 1)
 
             fmax_value = Math.Round(fmax_value, 2)
             fmax_time = Math.Round(fmax_time, 2)

@@ -1615,7 +1615,7 @@ Partial Public Class GARVEVEL_APP
                 favg = favg + (Double.Parse(dt_T6.Rows(j).Item(4)))
             Next
 
-            favg = favg / (f_end_position - f_start_position)
+            favg = favg / (f_end_position - f_start_position + 1)
 
 
 
@@ -1862,7 +1862,7 @@ Partial Public Class GARVEVEL_APP
                 favg = favg + (Double.Parse(dt_T6.Rows(j).Item(5)))
             Next
 
-            favg = favg / (f_end_position - f_start_position)
+            favg = favg / (f_end_position - f_start_position + 1)
 
 
             fmax_value = Math.Round(fmax_value, 2)

@@ -1375,7 +1375,7 @@ Partial Public Class GARVEVEL_APP
                 favg = favg + Double.Parse(dt_T7.Rows(a).Item(4))
             Next
             ' The average uses raw column 4 readings over the span.
-            favg = favg / (f_end_position - f_start_position)
+            favg = favg / (f_end_position - f_start_position + 1)
 
             fmax_value = Math.Round(fmax_value, 2)
             fmax_time = Math.Round(fmax_time, 2)
@@ -1399,14 +1399,14 @@ Partial Public Class GARVEVEL_APP
             Label_Ito_T7_SUMMARY.Visible = True
             Label_Tburn_T7_SUMMARY.Visible = True
 
-            ' This block reads TextBox_Ymin and TextBox_Ymax, not the _T7 boxes. With Ymin empty,
+            ' This block reads TextBox_Ymin_T7 and TextBox_Ymax_T7. With Ymin empty,
             ' T7_y_min_abs keeps its earlier value, and AxisY.Minimum is not set in this block.
-            If (TextBox_Ymin.Text <> "") Then
-                T7_y_min_abs = TextBox_Ymin.Text
+            If (TextBox_Ymin_T7.Text <> "") Then
+                T7_y_min_abs = TextBox_Ymin_T7.Text
             Else
             End If
-            If (TextBox_Ymax.Text <> "") Then
-                T7_y_max_abs = TextBox_Ymax.Text
+            If (TextBox_Ymax_T7.Text <> "") Then
+                T7_y_max_abs = TextBox_Ymax_T7.Text
             Else
                 T7_y_max_abs = fmax_value + 1
                 T7_y_max_abs = T7_y_max_abs + (T7_y_max_abs * 0.05)
@@ -1524,8 +1524,8 @@ Partial Public Class GARVEVEL_APP
             CheckBox_T7_SUMMARY.Checked = False
             CheckBox_T7_SUMMARY.Checked = True
 
-            ' This resets T7_y_min_abs to the axis minimum. A value typed into TextBox_Ymin only
-            ' shaped the START/END markers above.
+            ' This resets T7_y_min_abs to the axis minimum. The axis minimum already reflects any
+            ' typed Ymin.
             T7_y_min_abs = Chart_T7.ChartAreas("ChartArea_T7").AxisY.Minimum
 
         End If
@@ -1572,7 +1572,7 @@ Partial Public Class GARVEVEL_APP
                 favg = favg + Double.Parse(dt_T7.Rows(a).Item(5))
             Next
             ' The average uses raw column 5 readings over the span.
-            favg = favg / (f_end_position - f_start_position)
+            favg = favg / (f_end_position - f_start_position + 1)
 
             fmax_value = Math.Round(fmax_value, 2)
             fmax_time = Math.Round(fmax_time, 2)
@@ -1597,12 +1597,12 @@ Partial Public Class GARVEVEL_APP
             Label_Ito_T7_SUMMARY.Visible = True
             Label_Tburn_T7_SUMMARY.Visible = True
 
-            If (TextBox_Ymin.Text <> "") Then
-                T7_y_min_abs = TextBox_Ymin.Text
+            If (TextBox_Ymin_T7.Text <> "") Then
+                T7_y_min_abs = TextBox_Ymin_T7.Text
             Else
             End If
-            If (TextBox_Ymax.Text <> "") Then
-                T7_y_max_abs = TextBox_Ymax.Text
+            If (TextBox_Ymax_T7.Text <> "") Then
+                T7_y_max_abs = TextBox_Ymax_T7.Text
             Else
                 T7_y_max_abs = fmax_value + 1
                 T7_y_max_abs = T7_y_max_abs + (T7_y_max_abs * 0.05)

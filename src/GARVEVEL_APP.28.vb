@@ -1933,7 +1933,7 @@ Partial Public Class GARVEVEL_APP
             Next
 
             ' The divisor is non-zero, because the check above guarantees end > start.
-            favg = favg / (f_end_position - f_start_position)
+            favg = favg / (f_end_position - f_start_position + 1)
 
             fmax_value = Math.Round(fmax_value, 2)
             fmax_time = Math.Round(fmax_time, 2)
@@ -1957,19 +1957,19 @@ Partial Public Class GARVEVEL_APP
             Label_Ito_T8_SUMMARY.Visible = True
             Label_Tburn_T8_SUMMARY.Visible = True
 
-            ' Limits here come from TextBox_Ymin and TextBox_Ymax. With Ymin empty, T8_y_min_abs
+            ' Limits here come from TextBox_Ymin_T8 and TextBox_Ymax_T8. With Ymin empty, T8_y_min_abs
             ' keeps the value left by an earlier block or call.
-            If TextBox_Ymin.Text <> "" Then
+            If TextBox_Ymin_T8.Text <> "" Then
 
-                T8_y_min_abs = CDbl(TextBox_Ymin.Text)
+                T8_y_min_abs = CDbl(TextBox_Ymin_T8.Text)
 
             Else
 
             End If
 
-            If TextBox_Ymax.Text <> "" Then
+            If TextBox_Ymax_T8.Text <> "" Then
 
-                T8_y_max_abs = CDbl(TextBox_Ymax.Text)
+                T8_y_max_abs = CDbl(TextBox_Ymax_T8.Text)
 
             Else
 
@@ -2217,7 +2217,7 @@ Partial Public Class GARVEVEL_APP
 
 
             ' The divisor is non-zero, because the check above guarantees end > start.
-            favg = favg / (f_end_position - f_start_position)
+            favg = favg / (f_end_position - f_start_position + 1)
 
 
             fmax_value = Math.Round(fmax_value, 2)
@@ -2244,17 +2244,17 @@ Partial Public Class GARVEVEL_APP
 
             ' With Ymin empty, T8_y_min_abs keeps the value read back from the axis by an earlier
             ' block or call.
-            If TextBox_Ymin.Text <> "" Then
+            If TextBox_Ymin_T8.Text <> "" Then
 
-                T8_y_min_abs = CDbl(TextBox_Ymin.Text)
+                T8_y_min_abs = CDbl(TextBox_Ymin_T8.Text)
 
             Else
 
             End If
 
-            If TextBox_Ymax.Text <> "" Then
+            If TextBox_Ymax_T8.Text <> "" Then
 
-                T8_y_max_abs = CDbl(TextBox_Ymax.Text)
+                T8_y_max_abs = CDbl(TextBox_Ymax_T8.Text)
 
             Else
 

@@ -291,6 +291,7 @@ Partial Public Class GARVEVEL_APP
             ' Burnout is the first row at or after the start whose reading has fallen back to the
             ' baseline, once more than steady_state seconds have passed. The time test stops a dip
             ' just after ignition from ending the burn at once.
+            f_end_position = f_start_position
             If CheckBox_INCREMENTAL_T4.Checked Then
                 steady_state = Double.Parse(TextBox_STEADY_STATE_T4.Text)
                 For i As Integer = f_start_position To x_max - 1
@@ -332,9 +333,8 @@ Partial Public Class GARVEVEL_APP
 
             ' Every later step needs end greater than start: the average divides by their
             ' difference, and the padding reads row start + 1. If no end was found, f_end_position
-            ' keeps its previous value, and this test also catches an end left at or before the
-            ' new start. A message box with only an OK button returns Ok, so this always leaves
-            ' the method.
+            ' stays at the start, and this test catches it. A message box with only an OK button
+            ' returns Ok, so this always leaves the method.
             If f_start_position = f_end_position Or f_start_position >= f_end_position Then
                 If MsgBox("UNABLE TO DETECT START AND/OR END POSITION", MsgBoxStyle.Exclamation, "ERROR") = MsgBoxResult.Ok Then Exit Sub
             End If
@@ -405,8 +405,9 @@ Partial Public Class GARVEVEL_APP
 
             ' Each band doubles the one before it, with an exclusive lower limit and an inclusive
             ' upper limit. Classification uses the unrounded impulse. An impulse of zero or less,
-            ' or above 40960, matches no band, and motor_class and motor_level keep whatever they
-            ' held before.
+            ' or above 40960, matches no band, and motor_class and motor_level stay empty.
+            motor_class = ""
+            motor_level = ""
             If 0 < ito And ito <= 0.3125 Then
                 motor_class = "1/8A"
                 motor_level = "Micro"
@@ -520,7 +521,7 @@ Partial Public Class GARVEVEL_APP
             Label_Favg_T4.Text = "Favg=" + favg.ToString + " N"
             Label_Tburn_T4.Text = "Tburn=" + tburn.ToString + " sec"
             Label_Isp_T4.Text = "Isp=" + isp.ToString + " sec"
-            Label_Ito_T4.Text = "Ito=" + ito.ToString + " N/sec"
+            Label_Ito_T4.Text = "Ito=" + ito.ToString + " N·s"
             Label_Mgr_T4.Text = "Mgr=" + mgr.ToString + " gr"
             Label_CLASS_T4.Text = "CLASS " + motor_class
             Label_M_LEVEL_T4.Text = motor_level
@@ -1308,9 +1309,8 @@ Partial Public Class GARVEVEL_APP
             For i As Integer = f_start_position To f_end_position
                 favg = favg + Double.Parse(dt_T4.Rows(i).Item(4))
             Next
-            ' This uses the same divisor as the thrust channels, which the window check keeps at 1
-            ' or more.
-            favg = favg / (f_end_position - f_start_position)
+            ' Raw readings: the divisor is the number of rows summed.
+            favg = favg / (f_end_position - f_start_position + 1)
 
             fmax_value = Math.Round(fmax_value, 2)
             fmax_time = Math.Round(fmax_time, 2)
@@ -1334,15 +1334,15 @@ Partial Public Class GARVEVEL_APP
             Label_Ito_T4_SUMMARY.Visible = True
             Label_Tburn_T4_SUMMARY.Visible = True
 
-            ' These read TextBox_Ymin and TextBox_Ymax, not the _T4 boxes. With no typed minimum,
+            ' These read TextBox_Ymin_T4 and TextBox_Ymax_T4. With no typed minimum,
             ' T4_y_min_abs keeps the value from an earlier block or from the end of a previous
             ' run.
-            If Not TextBox_Ymin.Text = "" Then
-                T4_y_min_abs = CDbl(TextBox_Ymin.Text)
+            If Not TextBox_Ymin_T4.Text = "" Then
+                T4_y_min_abs = CDbl(TextBox_Ymin_T4.Text)
             Else : End If
 
-            If Not TextBox_Ymax.Text = "" Then
-                T4_y_max_abs = CDbl(TextBox_Ymax.Text)
+            If Not TextBox_Ymax_T4.Text = "" Then
+                T4_y_max_abs = CDbl(TextBox_Ymax_T4.Text)
             Else
                 T4_y_max_abs = fmax_value + 1.0
                 T4_y_max_abs = T4_y_max_abs + T4_y_max_abs * (5.0 / 100.0)
@@ -1505,7 +1505,7 @@ Partial Public Class GARVEVEL_APP
             For i As Integer = f_start_position To f_end_position
                 favg = favg + Double.Parse(dt_T4.Rows(i).Item(5))
             Next
-            favg = favg / (f_end_position - f_start_position)
+            favg = favg / (f_end_position - f_start_position + 1)
 
             fmax_value = Math.Round(fmax_value, 2)
             fmax_time = Math.Round(fmax_time, 2)
@@ -1527,14 +1527,14 @@ Partial Public Class GARVEVEL_APP
             Label_Ito_T4_SUMMARY.Visible = True
             Label_Tburn_T4_SUMMARY.Visible = True
 
-            ' As for channel C, these are the boxes without the _T4 suffix, and an empty minimum
+            ' As for channel C, these are the _T4 boxes, and an empty minimum
             ' keeps the earlier value.
-            If Not TextBox_Ymin.Text = "" Then
-                T4_y_min_abs = CDbl(TextBox_Ymin.Text)
+            If Not TextBox_Ymin_T4.Text = "" Then
+                T4_y_min_abs = CDbl(TextBox_Ymin_T4.Text)
             Else : End If
 
-            If Not TextBox_Ymax.Text = "" Then
-                T4_y_max_abs = CDbl(TextBox_Ymax.Text)
+            If Not TextBox_Ymax_T4.Text = "" Then
+                T4_y_max_abs = CDbl(TextBox_Ymax_T4.Text)
             Else
                 T4_y_max_abs = fmax_value + 1.0
                 T4_y_max_abs = T4_y_max_abs + T4_y_max_abs * (5.0 / 100.0)

@@ -88,7 +88,7 @@ Partial Public Class GARVEVEL_APP
                         ' the axis edge: a minimum of 200 becomes 199.
                         CH2_live_y_min = CH2_live_y_min - Math.Abs(CH2_live_y_min * 0.005)
                     Else
-                        CH2_live_y_min = CH2_live_y_min + Math.Abs(CH2_live_y_min * 0.005)
+                        CH2_live_y_min = CH2_live_y_min - Math.Abs(CH2_live_y_min * 0.005)
                     End If
 
                 Else
@@ -98,7 +98,7 @@ Partial Public Class GARVEVEL_APP
                     If (CH2_live_y_min > 0) Then
                         CH2_live_y_min = CH2_live_y_min - Math.Abs(CH2_live_y_min * 0.005)
                     Else
-                        CH2_live_y_min = CH2_live_y_min + Math.Abs(CH2_live_y_min * 0.005)
+                        CH2_live_y_min = CH2_live_y_min - Math.Abs(CH2_live_y_min * 0.005)
                     End If
                 End If
             End If
@@ -229,7 +229,7 @@ Partial Public Class GARVEVEL_APP
                     If (CH3_live_y_min > 0) Then
                         CH3_live_y_min = CH3_live_y_min - Math.Abs(CH3_live_y_min * 0.005)
                     Else
-                        CH3_live_y_min = CH3_live_y_min + Math.Abs(CH3_live_y_min * 0.005)
+                        CH3_live_y_min = CH3_live_y_min - Math.Abs(CH3_live_y_min * 0.005)
                     End If
 
                 Else
@@ -237,7 +237,7 @@ Partial Public Class GARVEVEL_APP
                     If (CH3_live_y_min > 0) Then
                         CH3_live_y_min = CH3_live_y_min - Math.Abs(CH3_live_y_min * 0.005)
                     Else
-                        CH3_live_y_min = CH3_live_y_min + Math.Abs(CH3_live_y_min * 0.005)
+                        CH3_live_y_min = CH3_live_y_min - Math.Abs(CH3_live_y_min * 0.005)
                     End If
                 End If
             End If
@@ -480,7 +480,7 @@ Partial Public Class GARVEVEL_APP
                     If (CH5_live_y_min > 0) Then
                         CH5_live_y_min = CH5_live_y_min - Math.Abs(CH5_live_y_min * 0.005)
                     Else
-                        CH5_live_y_min = CH5_live_y_min + Math.Abs(CH5_live_y_min * 0.005)
+                        CH5_live_y_min = CH5_live_y_min - Math.Abs(CH5_live_y_min * 0.005)
                     End If
 
                 Else
@@ -488,7 +488,7 @@ Partial Public Class GARVEVEL_APP
                     If (CH5_live_y_min > 0) Then
                         CH5_live_y_min = CH5_live_y_min - Math.Abs(CH5_live_y_min * 0.005)
                     Else
-                        CH5_live_y_min = CH5_live_y_min + Math.Abs(CH5_live_y_min * 0.005)
+                        CH5_live_y_min = CH5_live_y_min - Math.Abs(CH5_live_y_min * 0.005)
                     End If
                 End If
             End If

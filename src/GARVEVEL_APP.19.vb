@@ -1376,7 +1376,7 @@ Partial Public Class GARVEVEL_APP
             For i As Integer = f_start_position To f_end_position
                 favg = favg + Double.Parse(dt_T3.Rows(i).Item(4))
             Next i
-            favg = favg / (f_end_position - f_start_position)
+            favg = favg / (f_end_position - f_start_position + 1)
 
 
             'Round values
@@ -1608,7 +1608,7 @@ Partial Public Class GARVEVEL_APP
                 favg = favg + Double.Parse(dt_T3.Rows(i).Item(5))
             Next i
             ' The average spans the same start-to-end range as the other channels.
-            favg = favg / (f_end_position - f_start_position)
+            favg = favg / (f_end_position - f_start_position + 1)
 
 
             'Round values

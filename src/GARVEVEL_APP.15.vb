@@ -1489,15 +1489,15 @@ Partial Public Class GARVEVEL_APP
             Label_Ito_T1_SUMMARY.Visible = True
             Label_Tburn_T1_SUMMARY.Visible = True
 
-            ' These read TextBox_Ymin and TextBox_Ymax, not the _T1 boxes. With an empty Ymin box
+            ' These read TextBox_Ymin_T1 and TextBox_Ymax_T1. With an empty Ymin box
             ' the minimum keeps its previous value. This section sets only AxisY.Maximum.
-            If TextBox_Ymin.Text <> "" Then
-                T1_y_min_abs = CDbl(TextBox_Ymin.Text)
+            If TextBox_Ymin_T1.Text <> "" Then
+                T1_y_min_abs = CDbl(TextBox_Ymin_T1.Text)
             End If
 
 
-            If TextBox_Ymax.Text <> "" Then
-                T1_y_max_abs = CDbl(TextBox_Ymax.Text)
+            If TextBox_Ymax_T1.Text <> "" Then
+                T1_y_max_abs = CDbl(TextBox_Ymax_T1.Text)
             Else
                 T1_y_max_abs = fmax_value + 1
                 T1_y_max_abs = T1_y_max_abs + (T1_y_max_abs * 0.05)
@@ -1707,15 +1707,15 @@ Partial Public Class GARVEVEL_APP
             Label_Ito_T1_SUMMARY.Visible = True
             Label_Tburn_T1_SUMMARY.Visible = True
 
-            ' Uses the same shared TextBox_Ymin and TextBox_Ymax boxes as CHC. An empty Ymin box
+            ' Uses the same TextBox_Ymin_T1 and TextBox_Ymax_T1 boxes as CHC. An empty Ymin box
             ' keeps the previous minimum.
-            If TextBox_Ymin.Text <> "" Then
-                T1_y_min_abs = CDbl(TextBox_Ymin.Text)
+            If TextBox_Ymin_T1.Text <> "" Then
+                T1_y_min_abs = CDbl(TextBox_Ymin_T1.Text)
             End If
 
 
-            If TextBox_Ymax.Text <> "" Then
-                T1_y_max_abs = CDbl(TextBox_Ymax.Text)
+            If TextBox_Ymax_T1.Text <> "" Then
+                T1_y_max_abs = CDbl(TextBox_Ymax_T1.Text)
             Else
                 T1_y_max_abs = fmax_value + 1
                 T1_y_max_abs = T1_y_max_abs + (T1_y_max_abs * 0.05)

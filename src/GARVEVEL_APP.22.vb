@@ -1372,13 +1372,13 @@ Partial Public Class GARVEVEL_APP
             Label_Tburn_T5_SUMMARY.Visible = True
 
 
-            ' Reads the general Ymin and Ymax boxes, not the _T5 ones. An empty Ymin leaves
+            ' Reads the _T5 Ymin and Ymax boxes. An empty Ymin leaves
             ' T5_y_min_abs as the earlier branch or run left it.
-            If TextBox_Ymin.Text <> "" Then
-                T5_y_min_abs = CDbl(TextBox_Ymin.Text)
+            If TextBox_Ymin_T5.Text <> "" Then
+                T5_y_min_abs = CDbl(TextBox_Ymin_T5.Text)
             End If
-            If TextBox_Ymax.Text <> "" Then
-                T5_y_max_abs = CDbl(TextBox_Ymax.Text)
+            If TextBox_Ymax_T5.Text <> "" Then
+                T5_y_max_abs = CDbl(TextBox_Ymax_T5.Text)
             Else
                 T5_y_max_abs = fmax_value + 1
                 T5_y_max_abs = T5_y_max_abs + T5_y_max_abs * 0.05
@@ -1587,12 +1587,12 @@ Partial Public Class GARVEVEL_APP
             Label_Tburn_T5_SUMMARY.Visible = True
 
 
-            ' Reads the general Ymin and Ymax boxes. An empty Ymin keeps the current T5_y_min_abs.
-            If TextBox_Ymin.Text <> "" Then
-                T5_y_min_abs = CDbl(TextBox_Ymin.Text)
+            ' Reads the _T5 Ymin and Ymax boxes. An empty Ymin keeps the current T5_y_min_abs.
+            If TextBox_Ymin_T5.Text <> "" Then
+                T5_y_min_abs = CDbl(TextBox_Ymin_T5.Text)
             End If
-            If TextBox_Ymax.Text <> "" Then
-                T5_y_max_abs = CDbl(TextBox_Ymax.Text)
+            If TextBox_Ymax_T5.Text <> "" Then
+                T5_y_max_abs = CDbl(TextBox_Ymax_T5.Text)
             Else
                 T5_y_max_abs = fmax_value + 1
                 T5_y_max_abs = T5_y_max_abs + T5_y_max_abs * 0.05

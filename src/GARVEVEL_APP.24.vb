@@ -1648,17 +1648,16 @@ Partial Public Class GARVEVEL_APP
 
             'Plot START POSITION
 
-            If (TextBox_Ymin.Text <> "") Then
-                T6_y_min_abs = CDbl(TextBox_Ymin.Text)
+            If (TextBox_Ymin_T6.Text <> "") Then
+                T6_y_min_abs = CDbl(TextBox_Ymin_T6.Text)
             Else
 
             End If
 
-            ' This block reads TextBox_Ymin and TextBox_Ymax rather than the _T6 boxes used by the
-            ' thrust channels. With the minimum box empty, T6_y_min_abs keeps the value it got in
-            ' an earlier block or run.
-            If (TextBox_Ymax.Text <> "") Then
-                T6_y_max_abs = CDbl(TextBox_Ymax.Text)
+            ' This block reads the same _T6 Ymin and Ymax boxes as the thrust channels. With the
+            ' minimum box empty, T6_y_min_abs keeps the value it got in an earlier block or run.
+            If (TextBox_Ymax_T6.Text <> "") Then
+                T6_y_max_abs = CDbl(TextBox_Ymax_T6.Text)
             Else
                 T6_y_max_abs = fmax_value + 1.0
                 T6_y_max_abs = T6_y_max_abs + (T6_y_max_abs * 0.05)
@@ -1892,16 +1891,16 @@ Partial Public Class GARVEVEL_APP
 
             'Plot START POSITION
 
-            If (TextBox_Ymin.Text <> "") Then
-                T6_y_min_abs = CDbl(TextBox_Ymin.Text)
+            If (TextBox_Ymin_T6.Text <> "") Then
+                T6_y_min_abs = CDbl(TextBox_Ymin_T6.Text)
             Else
 
             End If
 
-            ' The temperature block uses the same TextBox_Ymin and TextBox_Ymax pair as channel C.
+            ' The temperature block uses the same TextBox_Ymin_T6 and TextBox_Ymax_T6 pair as channel C.
             ' Only the axis maximum is recomputed from the temperature peak.
-            If (TextBox_Ymax.Text <> "") Then
-                T6_y_max_abs = CDbl(TextBox_Ymax.Text)
+            If (TextBox_Ymax_T6.Text <> "") Then
+                T6_y_max_abs = CDbl(TextBox_Ymax_T6.Text)
             Else
                 T6_y_max_abs = fmax_value + 1.0
                 T6_y_max_abs = T6_y_max_abs + (T6_y_max_abs * 0.05)

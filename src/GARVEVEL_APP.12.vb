@@ -295,8 +295,9 @@ Partial Public Class GARVEVEL_APP
             ' The end is the first row at or below the baseline once more than steady_state
             ' seconds have passed since the start. Rows inside that time are ignored even if they
             ' fall to the baseline. The last row is never checked. With no match, f_end_position
-            ' keeps its earlier value while f_end_time holds the elapsed time at the last row
+            ' stays at the start while f_end_time holds the elapsed time at the last row
             ' checked.
+            f_end_position = f_start_position
             If CheckBox_incremental.Checked = True Then
                 steady_state = System.Double.Parse(TextBox_steady_state.Text)
                 For a = f_start_position To (x_max - 1)
@@ -977,6 +978,7 @@ Partial Public Class GARVEVEL_APP
             End If
 
             ' Same end rule as for thrust: at or below the baseline, after steady_state seconds.
+            f_end_position = f_start_position
             If CheckBox_incremental.Checked = True Then
                 steady_state = System.Double.Parse(TextBox_steady_state.Text)
                 For a = f_start_position To (x_max - 1)

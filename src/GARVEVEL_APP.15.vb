@@ -312,8 +312,9 @@ Partial Public Class GARVEVEL_APP
                 End If
             End If
 
-            ' When no sample qualifies, f_end_position keeps its previous value, and the start/end
+            ' When no sample qualifies, f_end_position stays at the start, and the start/end
             ' check below decides whether to go on.
+            f_end_position = f_start_position
             If CheckBox_INCREMENTAL_T1.Checked = True Then
                 steady_state = Double.Parse(TextBox_STEADY_STATE_T1.Text)
 
@@ -1018,6 +1019,7 @@ Partial Public Class GARVEVEL_APP
                 End If
             End If
 
+            f_end_position = f_start_position
             If CheckBox_INCREMENTAL_T1.Checked = True Then
                 steady_state = Double.Parse(TextBox_STEADY_STATE_T1.Text)
 

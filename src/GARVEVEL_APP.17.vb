@@ -252,13 +252,14 @@ Partial Public Class GARVEVEL_APP
 
             '// *********************STEADY STATE***********************
 
+            f_end_position = f_start_position
             If (CheckBox_INCREMENTAL_T2.Checked = True) Then
                 steady_state = Double.Parse(TextBox_STEADY_STATE_T2.Text)
 
                 ' The end is the first row from the start that falls back to or below the baseline
                 ' after more than steady_state seconds. Any earlier dip is ignored: with
                 ' steady_state 0.5, a row at 0.3 s below the baseline does not end the burn. If no
-                ' row qualifies, f_end_position keeps its earlier value. This search runs under
+                ' row qualifies, f_end_position stays at the start. This search runs under
                 ' the INCREMENTAL box.
                 For cha_steady_end = f_start_position To x_max - 1
 
@@ -929,6 +930,7 @@ Partial Public Class GARVEVEL_APP
 
             '// *********************STEADY STATE***********************
 
+            f_end_position = f_start_position
             If (CheckBox_INCREMENTAL_T2.Checked = True) Then
                 steady_state = Double.Parse(TextBox_STEADY_STATE_T2.Text)
 

@@ -290,6 +290,7 @@ Partial Public Class GARVEVEL_APP
 
             'Find the End position
             'Steady state time
+            f_end_position = f_start_position
             If CheckBox_INCREMENTAL_T3.Checked = True Then
                 ' End search after an increment start. The end is the first sample at or below the
                 ' baseline once more than steady_state seconds have passed since the start.
@@ -297,8 +298,8 @@ Partial Public Class GARVEVEL_APP
                 For i As Integer = f_start_position To x_max - 1
                     y1 = Double.Parse(dt_T3.Rows(i).Item(2))
                     ' f_end_time is recomputed on every pass, so after a search that finds nothing
-                    ' it holds the time of the last row tested. In that case f_end_position keeps
-                    ' its earlier value.
+                    ' it holds the time of the last row tested. In that case f_end_position stays
+                    ' at the start.
                     f_end_time = Double.Parse(dt_T3.Rows(i).Item(1)) - f_start_time
                     ' The time condition stops a dip in the first steady_state seconds from ending
                     ' the burn.
@@ -956,6 +957,7 @@ Partial Public Class GARVEVEL_APP
 
             'Find the End position
             'Steady state time
+            f_end_position = f_start_position
             If CheckBox_INCREMENTAL_T3.Checked = True Then
                 steady_state = Double.Parse(TextBox_STEADY_STATE_T3.Text)
                 For i As Integer = f_start_position To x_max - 1

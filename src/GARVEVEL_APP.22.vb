@@ -277,6 +277,7 @@ Partial Public Class GARVEVEL_APP
                 End If
             End If
 
+            f_end_position = f_start_position
             If CheckBox_INCREMENTAL_T5.Checked = True Then
                 'FIND Xmax FOR INCREMENTAL STEADY STATE METHOD
                 steady_state = Double.Parse(TextBox_STEADY_STATE_T5.Text)
@@ -287,7 +288,7 @@ Partial Public Class GARVEVEL_APP
                 For i As Integer = f_start_position To x_max - 1
                     y1 = Double.Parse(dt_T5.Rows(i).Item(2))
                     f_end_time = Double.Parse(dt_T5.Rows(i).Item(1)) - f_start_time
-                    ' If no row matches, f_end_position keeps its earlier value, while f_end_time
+                    ' If no row matches, f_end_position stays at the start, while f_end_time
                     ' holds the elapsed time at the last row checked.
                     If y1 <= f_start_value And f_end_time > steady_state Then
                         f_end_position = i
@@ -935,6 +936,7 @@ Partial Public Class GARVEVEL_APP
                 End If
             End If
 
+            f_end_position = f_start_position
             If CheckBox_INCREMENTAL_T5.Checked = True Then
                 'FIND Xmax FOR INCREMENTAL STEADY STATE METHOD
                 steady_state = Double.Parse(TextBox_STEADY_STATE_T5.Text)

@@ -376,6 +376,7 @@ Partial Public Class GARVEVEL_APP
 
             'Search F_END
 
+            f_end_position = f_start_position
             If (CheckBox_INCREMENTAL_T6.Checked = True) Then
 
                 steady_state = Double.Parse(TextBox_STEADY_STATE_T6.Text)
@@ -385,7 +386,7 @@ Partial Public Class GARVEVEL_APP
                 ' below the baseline and that lies more than steady_state seconds after the start.
                 ' The time condition keeps a dip during ignition from ending the burn early. The
                 ' loop stops at x_max - 1, so the last row is never picked, and without a match
-                ' f_end_position keeps its earlier value.
+                ' f_end_position stays at the start.
                 For j = f_start_position To x_max - 1
 
                     y1 = Double.Parse(dt_T6.Rows(j).Item(2))
@@ -1150,6 +1151,7 @@ Partial Public Class GARVEVEL_APP
 
             End If
 
+            f_end_position = f_start_position
             If (CheckBox_INCREMENTAL_T6.Checked = True) Then
 
                 steady_state = Double.Parse(TextBox_STEADY_STATE_T6.Text)

@@ -292,11 +292,12 @@ Partial Public Class GARVEVEL_APP
             End If
 
             'get value back to baseline, incremental
+            f_end_position = f_start_position
             If (CheckBox_INCREMENTAL_T7.Checked = True) Then
                 steady_state = Double.Parse(TextBox_STEADY_STATE_T7.Text)
                 For a = f_start_position To x_max - 1
                     y1 = Double.Parse(dt_T7.Rows(a).Item(2))
-                    ' If no sample matches, f_end_position keeps its earlier value, while
+                    ' If no sample matches, f_end_position stays at the start, while
                     ' f_end_time is left at the elapsed time of row x_max - 1.
                     f_end_time = Double.Parse(dt_T7.Rows(a).Item(1)) - f_start_time
                     ' The end is the first sample at or below the baseline more than steady_state
@@ -952,6 +953,7 @@ Partial Public Class GARVEVEL_APP
             End If
 
             'get value back to baseline, incremental
+            f_end_position = f_start_position
             If (CheckBox_INCREMENTAL_T7.Checked = True) Then
                 steady_state = Double.Parse(TextBox_STEADY_STATE_T7.Text)
                 For a = f_start_position To x_max - 1

@@ -414,6 +414,7 @@ Partial Public Class GARVEVEL_APP
             ' The burn ends at the first row from the start whose raw value has fallen back to the
             ' baseline or below. No row within the first steady_state seconds after the start can
             ' end it.
+            f_end_position = f_start_position
             If CheckBox_INCREMENTAL_T8.Checked = True Then
 
                 steady_state = Double.Parse(TextBox_STEADY_STATE_T8.Text)
@@ -467,8 +468,8 @@ Partial Public Class GARVEVEL_APP
 
             End If
 
-            ' This also catches the case where no end was found. f_end_position then keeps the
-            ' value it held before, which can lie before the new start. Exit Sub leaves the whole
+            ' This also catches the case where no end was found. f_end_position then stays at
+            ' the start. Exit Sub leaves the whole
             ' method, so the remaining channel blocks are skipped and the chart area stays hidden.
             If f_start_position = f_end_position Or f_start_position >= f_end_position Then
 
@@ -1339,6 +1340,7 @@ Partial Public Class GARVEVEL_APP
             End If
 
 
+            f_end_position = f_start_position
             If CheckBox_INCREMENTAL_T8.Checked = True Then
 
                 steady_state = Double.Parse(TextBox_STEADY_STATE_T8.Text)

@@ -924,6 +924,7 @@ Partial Public Class GARVEVEL_APP
                 End If
             End If
 
+            f_end_position = f_start_position
             If CheckBox_INCREMENTAL_T4.Checked Then
                 steady_state = Double.Parse(TextBox_STEADY_STATE_T4.Text)
                 For i As Integer = f_start_position To x_max - 1

@@ -420,9 +420,11 @@ Partial Public Class GARVEVEL_APP
 
             ' Each class spans twice the impulse of the one before, with the upper bound
             ' inclusive: above 1.25 up to 2.5 N·s is A, above 2.5 up to 5 is B. An impulse of zero
-            ' or less, or above 40960, matches no range, and motor_class and motor_level then keep
-            ' their earlier values. The unrounded ito is tested here, because rounding happens
+            ' or less, or above 40960, matches no range, and motor_class and motor_level then stay
+            ' empty. The unrounded ito is tested here, because rounding happens
             ' later and only for display.
+            motor_class = ""
+            motor_level = ""
             If (0 < ito And ito <= 0.3125) Then
                 motor_class = "1/8A"
                 motor_level = "Micro"
@@ -1076,6 +1078,8 @@ Partial Public Class GARVEVEL_APP
             ' The class below comes from column 3's unrounded impulse.
             isp = (ito) / (mgr * 0.00980665002864)
 
+            motor_class = ""
+            motor_level = ""
             If (0 < ito And ito <= 0.3125) Then
                 motor_class = "1/8A"
                 motor_level = "Micro"

@@ -453,6 +453,8 @@ Partial Public Class GARVEVEL_APP
             ' bounds inclusive, tested on the unrounded impulse. Example: 7.5 N·s is class C. An
             ' impulse of zero or less, or above 40960, matches no band, and the previous class and
             ' level text stay.
+            motor_class = ""
+            motor_level = ""
             If 0 < ito And ito <= 0.3125 Then
                 motor_class = "1/8A"
                 motor_level = "Micro"
@@ -1130,6 +1132,8 @@ Partial Public Class GARVEVEL_APP
 
             isp = ito / (mgr * 0.00980665002864)
 
+            motor_class = ""
+            motor_level = ""
             If 0 < ito And ito <= 0.3125 Then
                 motor_class = "1/8A"
                 motor_level = "Micro"

@@ -405,9 +405,11 @@ Partial Public Class GARVEVEL_APP
 
             ' Class bounds double at each step from 0.3125 N·s. Each range excludes its lower
             ' bound and includes its upper one, so exactly 2.5 N·s is class A. An impulse at or
-            ' below 0, or above 40960, matches no range, and motor_class and motor_level keep the
-            ' values from an earlier run. The test uses the unrounded impulse, because rounding
+            ' below 0, or above 40960, matches no range, and motor_class and motor_level stay
+            ' empty. The test uses the unrounded impulse, because rounding
             ' happens only at 454.
+            motor_class = ""
+            motor_level = ""
             If (0 < ito And ito <= 0.3125) Then
                 motor_class = "1/8A"
                 motor_level = "Micro"
@@ -1055,6 +1057,8 @@ Partial Public Class GARVEVEL_APP
 
             ' The same class bounds apply to the CHB impulse. A value outside them leaves the
             ' earlier class shown.
+            motor_class = ""
+            motor_level = ""
             If (0 < ito And ito <= 0.3125) Then
                 motor_class = "1/8A"
                 motor_level = "Micro"

@@ -429,6 +429,8 @@ Partial Public Class GARVEVEL_APP
             ' Impulse classes in N·s, where each class limit is double the one below. Example:
             ' 1.25 to 2.5 is A and 2.5 to 5 is B. Each band excludes its lower limit and includes
             ' its upper limit, so exactly 2.5 is class A.
+            motor_class = ""
+            motor_level = ""
             If 0 < ito And ito <= 0.3125 Then
                 motor_class = "1/8A"
                 motor_level = "Micro"
@@ -498,7 +500,7 @@ Partial Public Class GARVEVEL_APP
                 motor_level = "Level 3"
             End If
             ' O is the highest class tested. An impulse above 40960 N·s, or zero or below, matches
-            ' no band, so motor_class and motor_level keep their earlier values.
+            ' no band, so motor_class and motor_level stay empty.
             If 20480 < ito And ito <= 40960 Then
                 motor_class = "O"
                 motor_level = "Level 3"
@@ -1059,6 +1061,8 @@ Partial Public Class GARVEVEL_APP
                 mgr = (mgr_start - mgr_end) / 0.00980665
             End If
             isp = ito / (mgr * 0.00980665002864)
+            motor_class = ""
+            motor_level = ""
             If 0 < ito And ito <= 0.3125 Then
                 motor_class = "1/8A"
                 motor_level = "Micro"

@@ -407,8 +407,10 @@ Partial Public Class GARVEVEL_APP
 
             ' Each band doubles the upper limit of the one before. Bands are open below and closed
             ' above, so an ito of exactly 0.625 is 1/4A and 0.6251 is 1/2A. An ito of zero or
-            ' less, or above 40960, matches no band, so motor_class and motor_level keep whatever
-            ' the previous run set. The test uses ito before it is rounded further down.
+            ' less, or above 40960, matches no band, so motor_class and motor_level stay empty.
+            ' The test uses ito before it is rounded further down.
+            motor_class = ""
+            motor_level = ""
             If 0 < ito And ito <= 0.3125 Then
                 motor_class = "1/8A"
                 motor_level = "Micro"
@@ -1035,6 +1037,8 @@ Partial Public Class GARVEVEL_APP
             ' Specific impulse for column 3 in seconds, as for channel A.
             isp = ito / (mgr * 0.00980665002864)
 
+            motor_class = ""
+            motor_level = ""
             If 0 < ito And ito <= 0.3125 Then
                 motor_class = "1/8A"
                 motor_level = "Micro"

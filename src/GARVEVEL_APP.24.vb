@@ -532,7 +532,9 @@ Partial Public Class GARVEVEL_APP
             ' Classes follow total impulse in bands that double at each step, open at the lower
             ' bound and closed at the upper. 2.5 N·s is class A, and 2.51 N·s is class B. An
             ' impulse of 0 or less, or above 40960, matches no band, and motor_class and
-            ' motor_level keep their earlier values.
+            ' motor_level stay empty.
+            motor_class = ""
+            motor_level = ""
             If (0.0 < ito And ito <= 0.3125) Then
                 motor_class = "1/8A"
                 motor_level = "Micro"
@@ -1269,6 +1271,8 @@ Partial Public Class GARVEVEL_APP
             isp = ito / (mgr * 0.00980665002864)
 
 
+            motor_class = ""
+            motor_level = ""
             If (0.0 < ito And ito <= 0.3125) Then
                 motor_class = "1/8A"
                 motor_level = "Micro"

@@ -419,10 +419,12 @@ Partial Public Class GARVEVEL_APP
             isp = ito / (mgr * 0.00980665002864)
 
             'determine motor class
+            motor_class = ""
+            motor_level = ""
             If (0 < ito And ito <= 0.3125) Then
                 ' The bands double from 0.3125 N·s upward, and each upper bound is inclusive, so
                 ' exactly 2.5 is class A. An Ito of 0 or less, or above 40960, matches no band,
-                ' and class and level keep their earlier values.
+                ' and class and level stay empty.
                 motor_class = "1/8A"
                 motor_level = "Micro"
             End If
@@ -1062,6 +1064,8 @@ Partial Public Class GARVEVEL_APP
             isp = ito / (mgr * 0.00980665002864)
 
             'determine motor class
+            motor_class = ""
+            motor_level = ""
             If (0 < ito And ito <= 0.3125) Then
                 ' Bands double each step, and the upper bounds are inclusive. Outside 0 to 40960,
                 ' the earlier class is kept.

@@ -591,8 +591,10 @@ Partial Public Class GARVEVEL_APP
 
             ' The class bounds double at each step and the upper bounds are inclusive, so exactly
             ' 2.5 N·s is class A. An impulse of zero or less, or above 40960, matches no range,
-            ' and motor_class and motor_level keep their previous values. Classification uses the
+            ' and motor_class and motor_level stay empty. Classification uses the
             ' unrounded impulse.
+            motor_class = ""
+            motor_level = ""
             If 0.0 < ito And ito <= 0.3125 Then
 
                 motor_class = "1/8A"
@@ -1501,8 +1503,9 @@ Partial Public Class GARVEVEL_APP
             ' Same Isp conversion as channel A, with mass in grams times g/1000.
             isp = ((ito) / (mgr * 0.00980665002864)) 'sec
 
-            ' Same class table as channel A. Out-of-range impulses keep the previous class and
-            ' level.
+            ' Same class table as channel A. Out-of-range impulses leave class and level empty.
+            motor_class = ""
+            motor_level = ""
             If 0.0 < ito And ito <= 0.3125 Then
 
                 motor_class = "1/8A"

@@ -1006,6 +1006,8 @@ Partial Public Class GARVEVEL_APP
 
             isp = (ito) / (mgr * (0.00980665002864))
 
+            motor_class = ""
+            motor_level = ""
             If 0 < ito And ito <= 0.3125 Then
                 motor_class = "1/8A"
                 motor_level = "Micro"

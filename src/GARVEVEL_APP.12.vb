@@ -522,7 +522,7 @@ Partial Public Class GARVEVEL_APP
 
             Label_R2.Text = "Tburn=" + (tburn).ToString + " sec"
             Label_R6.Text = "Isp=" + (isp).ToString + " sec"
-            Label_R10.Text = "Ito=" + (ito).ToString + " N/sec"
+            Label_R10.Text = "Ito=" + (ito).ToString + " N·s"
 
             Label_R3.Text = "Mgr=" + (mgr).ToString + " gr"
             Label_R7.Text = "CLASS " + motor_class
@@ -1172,7 +1172,7 @@ Partial Public Class GARVEVEL_APP
 
             Label_R2.Text = "Tburn=" + (tburn).ToString + " sec"
             Label_R6.Text = "Isp=" + (isp).ToString + " sec"
-            Label_R10.Text = "Ito=" + (ito).ToString + " N/sec"
+            Label_R10.Text = "Ito=" + (ito).ToString + " N·s"
 
             Label_R3.Text = "Mgr=" + (mgr).ToString + " gr"
             Label_R7.Text = "CLASS " + motor_class

@@ -566,7 +566,7 @@ Partial Public Class GARVEVEL_APP
             Label_Favg_T1.Text = "Favg=" + favg.ToString + " N"
             Label_Tburn_T1.Text = "Tburn=" + tburn.ToString + " sec"
             Label_Isp_T1.Text = "Isp=" + isp.ToString + " sec"
-            Label_Ito_T1.Text = "Ito=" + ito.ToString + " N/sec"
+            Label_Ito_T1.Text = "Ito=" + ito.ToString + " N·s"
             Label_Mgr_T1.Text = "Mgr=" + mgr.ToString + " gr"
             Label_CLASS_T1.Text = "CLASS " + motor_class
             Label_M_LEVEL_T1.Text = motor_level
@@ -585,7 +585,7 @@ Partial Public Class GARVEVEL_APP
 
             Label_Fmax_T1_SUMMARY.Text = "Fmax=" + fmax_value.ToString + " N"
             Label_Favg_T1_SUMMARY.Text = "Favg=" + favg.ToString + " N"
-            Label_Ito_T1_SUMMARY.Text = "Ito=" + ito.ToString + " N/sec"
+            Label_Ito_T1_SUMMARY.Text = "Ito=" + ito.ToString + " N·s"
             Label_Isp_T1_SUMMARY.Text = "Isp=" + isp.ToString + " sec"
             Label_Tburn_T1_SUMMARY.Text = "Tburn=" + tburn.ToString + " sec"
             Label_Mgr_T1_SUMMARY.Text = "Mgr=" + mgr.ToString + " gr"
@@ -1242,7 +1242,7 @@ Partial Public Class GARVEVEL_APP
             Label_Favg_T1.Text = "Favg=" + favg.ToString + " N"
             Label_Tburn_T1.Text = "Tburn=" + tburn.ToString + " sec"
             Label_Isp_T1.Text = "Isp=" + isp.ToString + " sec"
-            Label_Ito_T1.Text = "Ito=" + ito.ToString + " N/sec"
+            Label_Ito_T1.Text = "Ito=" + ito.ToString + " N·s"
             Label_Mgr_T1.Text = "Mgr=" + mgr.ToString + " gr"
             Label_CLASS_T1.Text = "CLASS " + motor_class
             Label_M_LEVEL_T1.Text = motor_level
@@ -1261,7 +1261,7 @@ Partial Public Class GARVEVEL_APP
 
             Label_Fmax_T1_SUMMARY.Text = "Fmax=" + fmax_value.ToString + " N"
             Label_Favg_T1_SUMMARY.Text = "Favg=" + favg.ToString + " N"
-            Label_Ito_T1_SUMMARY.Text = "Ito=" + ito.ToString + " N/sec"
+            Label_Ito_T1_SUMMARY.Text = "Ito=" + ito.ToString + " N·s"
             Label_Isp_T1_SUMMARY.Text = "Isp=" + isp.ToString + " sec"
             Label_Tburn_T1_SUMMARY.Text = "Tburn=" + tburn.ToString + " sec"
             Label_Mgr_T1_SUMMARY.Text = "Mgr=" + mgr.ToString + " gr"

@@ -541,7 +541,7 @@ Partial Public Class GARVEVEL_APP
             Label_Favg_T2.Text = "Favg=" + favg.ToString + " N"
             Label_Tburn_T2.Text = "Tburn=" + tburn.ToString + " sec"
             Label_Isp_T2.Text = "Isp=" + isp.ToString + " sec"
-            Label_Ito_T2.Text = "Ito=" + ito.ToString + " N/sec"
+            Label_Ito_T2.Text = "Ito=" + ito.ToString + " N·s"
             Label_Mgr_T2.Text = "Mgr=" + mgr.ToString + " gr"
             Label_CLASS_T2.Text = "CLASS " + motor_class
             Label_M_LEVEL_T2.Text = motor_level
@@ -559,7 +559,7 @@ Partial Public Class GARVEVEL_APP
 
             Label_Fmax_T2_SUMMARY.Text = "Fmax=" + fmax_value.ToString + " N"
             Label_Favg_T2_SUMMARY.Text = "Favg=" + favg.ToString + " N"
-            Label_Ito_T2_SUMMARY.Text = "Ito=" + ito.ToString + " N/sec"
+            Label_Ito_T2_SUMMARY.Text = "Ito=" + ito.ToString + " N·s"
             Label_Isp_T2_SUMMARY.Text = "Isp=" + isp.ToString + " sec"
             Label_Tburn_T2_SUMMARY.Text = "Tburn=" + tburn.ToString + " sec"
             Label_Mgr_T2_SUMMARY.Text = "Mgr=" + mgr.ToString + " gr"
@@ -1184,7 +1184,7 @@ Partial Public Class GARVEVEL_APP
             Label_Favg_T2.Text = "Favg=" + favg.ToString + " N"
             Label_Tburn_T2.Text = "Tburn=" + tburn.ToString + " sec"
             Label_Isp_T2.Text = "Isp=" + isp.ToString + " sec"
-            Label_Ito_T2.Text = "Ito=" + ito.ToString + " N/sec"
+            Label_Ito_T2.Text = "Ito=" + ito.ToString + " N·s"
             Label_Mgr_T2.Text = "Mgr=" + mgr.ToString + " gr"
             Label_CLASS_T2.Text = "CLASS " + motor_class
             Label_M_LEVEL_T2.Text = motor_level
@@ -1202,7 +1202,7 @@ Partial Public Class GARVEVEL_APP
 
             Label_Fmax_T2_SUMMARY.Text = "Fmax=" + fmax_value.ToString + " N"
             Label_Favg_T2_SUMMARY.Text = "Favg=" + favg.ToString + " N"
-            Label_Ito_T2_SUMMARY.Text = "Ito=" + ito.ToString + " N/sec"
+            Label_Ito_T2_SUMMARY.Text = "Ito=" + ito.ToString + " N·s"
             Label_Isp_T2_SUMMARY.Text = "Isp=" + isp.ToString + " sec"
             Label_Tburn_T2_SUMMARY.Text = "Tburn=" + tburn.ToString + " sec"
             Label_Mgr_T2_SUMMARY.Text = "Mgr=" + mgr.ToString + " gr"

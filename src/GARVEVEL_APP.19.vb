@@ -533,7 +533,7 @@ Partial Public Class GARVEVEL_APP
             Label_Isp_T3.Text = "Isp=" + isp.ToString() + " sec"
             ' The text shown comes only from these rounded values, so two decimals is the finest
             ' detail on screen.
-            Label_Ito_T3.Text = "Ito=" + ito.ToString() + " N/sec"
+            Label_Ito_T3.Text = "Ito=" + ito.ToString() + " N·s"
             Label_Mgr_T3.Text = "Mgr=" + mgr.ToString() + " gr"
             Label_CLASS_T3.Text = "CLASS " + motor_class
             Label_M_LEVEL_T3.Text = motor_level
@@ -551,7 +551,7 @@ Partial Public Class GARVEVEL_APP
             'On Summary
             Label_Fmax_T3_SUMMARY.Text = "Fmax=" + fmax_value.ToString() + " N"
             Label_Favg_T3_SUMMARY.Text = "Favg=" + favg.ToString() + " N"
-            Label_Ito_T3_SUMMARY.Text = "Ito=" + ito.ToString() + " N/sec"
+            Label_Ito_T3_SUMMARY.Text = "Ito=" + ito.ToString() + " N·s"
             Label_Isp_T3_SUMMARY.Text = "Isp=" + isp.ToString() + " sec"
             Label_Tburn_T3_SUMMARY.Text = "Tburn=" + tburn.ToString() + " sec"
             Label_Mgr_T3_SUMMARY.Text = "Mgr=" + mgr.ToString() + " gr"
@@ -1155,7 +1155,7 @@ Partial Public Class GARVEVEL_APP
             Label_Favg_T3.Text = "Favg=" + favg.ToString() + " N"
             Label_Tburn_T3.Text = "Tburn=" + tburn.ToString() + " sec"
             Label_Isp_T3.Text = "Isp=" + isp.ToString() + " sec"
-            Label_Ito_T3.Text = "Ito=" + ito.ToString() + " N/sec"
+            Label_Ito_T3.Text = "Ito=" + ito.ToString() + " N·s"
             Label_Mgr_T3.Text = "Mgr=" + mgr.ToString() + " gr"
             Label_CLASS_T3.Text = "CLASS " + motor_class
             Label_M_LEVEL_T3.Text = motor_level
@@ -1173,7 +1173,7 @@ Partial Public Class GARVEVEL_APP
             'On Summary
             Label_Fmax_T3_SUMMARY.Text = "Fmax=" + fmax_value.ToString() + " N"
             Label_Favg_T3_SUMMARY.Text = "Favg=" + favg.ToString() + " N"
-            Label_Ito_T3_SUMMARY.Text = "Ito=" + ito.ToString() + " N/sec"
+            Label_Ito_T3_SUMMARY.Text = "Ito=" + ito.ToString() + " N·s"
             Label_Isp_T3_SUMMARY.Text = "Isp=" + isp.ToString() + " sec"
             Label_Tburn_T3_SUMMARY.Text = "Tburn=" + tburn.ToString() + " sec"
             Label_Mgr_T3_SUMMARY.Text = "Mgr=" + mgr.ToString() + " gr"

@@ -508,7 +508,7 @@ Partial Public Class GARVEVEL_APP
             Label_Favg_T5.Text = "Favg=" & favg.ToString & " N"
             Label_Tburn_T5.Text = "Tburn=" & tburn.ToString & " sec"
             Label_Isp_T5.Text = "Isp=" & isp.ToString & " sec"
-            Label_Ito_T5.Text = "Ito=" & ito.ToString & " N/sec"
+            Label_Ito_T5.Text = "Ito=" & ito.ToString & " N·s"
             Label_Mgr_T5.Text = "Mgr=" & mgr.ToString & " gr"
 
             Label_CLASS_T5.Text = "CLASS " & motor_class
@@ -526,7 +526,7 @@ Partial Public Class GARVEVEL_APP
 
             Label_Fmax_T5_SUMMARY.Text = "Fmax=" & fmax_value.ToString & " N"
             Label_Favg_T5_SUMMARY.Text = "Favg=" & favg.ToString & " N"
-            Label_Ito_T5_SUMMARY.Text = "Ito=" & ito.ToString & " N/sec"
+            Label_Ito_T5_SUMMARY.Text = "Ito=" & ito.ToString & " N·s"
             Label_Isp_T5_SUMMARY.Text = "Isp=" & isp.ToString & " sec"
             Label_Tburn_T5_SUMMARY.Text = "Tburn=" & tburn.ToString & " sec"
             Label_Mgr_T5_SUMMARY.Text = "Mgr=" & mgr.ToString & " gr"
@@ -1130,7 +1130,7 @@ Partial Public Class GARVEVEL_APP
             Label_Favg_T5.Text = "Favg=" & favg.ToString & " N"
             Label_Tburn_T5.Text = "Tburn=" & tburn.ToString & " sec"
             Label_Isp_T5.Text = "Isp=" & isp.ToString & " sec"
-            Label_Ito_T5.Text = "Ito=" & ito.ToString & " N/sec"
+            Label_Ito_T5.Text = "Ito=" & ito.ToString & " N·s"
             Label_Mgr_T5.Text = "Mgr=" & mgr.ToString & " gr"
 
             Label_CLASS_T5.Text = "CLASS " & motor_class
@@ -1148,7 +1148,7 @@ Partial Public Class GARVEVEL_APP
 
             Label_Fmax_T5_SUMMARY.Text = "Fmax=" & fmax_value.ToString & " N"
             Label_Favg_T5_SUMMARY.Text = "Favg=" & favg.ToString & " N"
-            Label_Ito_T5_SUMMARY.Text = "Ito=" & ito.ToString & " N/sec"
+            Label_Ito_T5_SUMMARY.Text = "Ito=" & ito.ToString & " N·s"
             Label_Isp_T5_SUMMARY.Text = "Isp=" & isp.ToString & " sec"
             Label_Tburn_T5_SUMMARY.Text = "Tburn=" & tburn.ToString & " sec"
             Label_Mgr_T5_SUMMARY.Text = "Mgr=" & mgr.ToString & " gr"

@@ -648,7 +648,7 @@ Partial Public Class GARVEVEL_APP
             Label_Favg_T6.Text = "Favg=" + favg.ToString + " N"
             Label_Tburn_T6.Text = "Tburn=" + tburn.ToString + " sec"
             Label_Isp_T6.Text = "Isp=" + isp.ToString + " sec"
-            Label_Ito_T6.Text = "Ito=" + ito.ToString + " N/sec"
+            Label_Ito_T6.Text = "Ito=" + ito.ToString + " N·s"
             Label_Mgr_T6.Text = "Mgr=" + mgr.ToString + " gr"
             Label_CLASS_T6.Text = "CLASS " + motor_class
             Label_M_LEVEL_T6.Text = motor_level
@@ -666,7 +666,7 @@ Partial Public Class GARVEVEL_APP
 
             Label_Fmax_T6_SUMMARY.Text = "Fmax=" + fmax_value.ToString + " N"
             Label_Favg_T6_SUMMARY.Text = "Favg=" + favg.ToString + " N"
-            Label_Ito_T6_SUMMARY.Text = "Ito=" + ito.ToString + " N/sec"
+            Label_Ito_T6_SUMMARY.Text = "Ito=" + ito.ToString + " N·s"
             Label_Isp_T6_SUMMARY.Text = "Isp=" + isp.ToString + " sec"
             Label_Tburn_T6_SUMMARY.Text = "Tburn=" + tburn.ToString + " sec"
             Label_Mgr_T6_SUMMARY.Text = "Mgr=" + mgr.ToString + " gr"
@@ -1382,7 +1382,7 @@ Partial Public Class GARVEVEL_APP
             Label_Favg_T6.Text = "Favg=" + favg.ToString + " N"
             Label_Tburn_T6.Text = "Tburn=" + tburn.ToString + " sec"
             Label_Isp_T6.Text = "Isp=" + isp.ToString + " sec"
-            Label_Ito_T6.Text = "Ito=" + ito.ToString + " N/sec"
+            Label_Ito_T6.Text = "Ito=" + ito.ToString + " N·s"
             Label_Mgr_T6.Text = "Mgr=" + mgr.ToString + " gr"
             Label_CLASS_T6.Text = "CLASS " + motor_class
             Label_M_LEVEL_T6.Text = motor_level
@@ -1400,7 +1400,7 @@ Partial Public Class GARVEVEL_APP
 
             Label_Fmax_T6_SUMMARY.Text = "Fmax=" + fmax_value.ToString + " N"
             Label_Favg_T6_SUMMARY.Text = "Favg=" + favg.ToString + " N"
-            Label_Ito_T6_SUMMARY.Text = "Ito=" + ito.ToString + " N/sec"
+            Label_Ito_T6_SUMMARY.Text = "Ito=" + ito.ToString + " N·s"
             Label_Isp_T6_SUMMARY.Text = "Isp=" + isp.ToString + " sec"
             Label_Tburn_T6_SUMMARY.Text = "Tburn=" + tburn.ToString + " sec"
             Label_Mgr_T6_SUMMARY.Text = "Mgr=" + mgr.ToString + " gr"

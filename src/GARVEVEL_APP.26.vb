@@ -537,7 +537,7 @@ Partial Public Class GARVEVEL_APP
             Label_Favg_T7.Text = "Favg=" + favg.ToString + " N"
             Label_Tburn_T7.Text = "Tburn=" + tburn.ToString + " sec"
             Label_Isp_T7.Text = "Isp=" + isp.ToString + " sec"
-            Label_Ito_T7.Text = "Ito=" + ito.ToString + " N/sec"
+            Label_Ito_T7.Text = "Ito=" + ito.ToString + " N·s"
             Label_Mgr_T7.Text = "Mgr=" + mgr.ToString + " gr"
             Label_CLASS_T7.Text = "CLASS " + motor_class
             Label_M_LEVEL_T7.Text = motor_level
@@ -554,7 +554,7 @@ Partial Public Class GARVEVEL_APP
 
             Label_Fmax_T7_SUMMARY.Text = "Fmax=" + fmax_value.ToString + " N"
             Label_Favg_T7_SUMMARY.Text = "Favg=" + favg.ToString + " N"
-            Label_Ito_T7_SUMMARY.Text = "Ito=" + ito.ToString + " N/sec"
+            Label_Ito_T7_SUMMARY.Text = "Ito=" + ito.ToString + " N·s"
             Label_Isp_T7_SUMMARY.Text = "Isp=" + isp.ToString + " sec"
             Label_Tburn_T7_SUMMARY.Text = "Tburn=" + tburn.ToString + " sec"
             Label_Mgr_T7_SUMMARY.Text = "Mgr=" + mgr.ToString + " gr"
@@ -1176,7 +1176,7 @@ Partial Public Class GARVEVEL_APP
             Label_Favg_T7.Text = "Favg=" + favg.ToString + " N"
             Label_Tburn_T7.Text = "Tburn=" + tburn.ToString + " sec"
             Label_Isp_T7.Text = "Isp=" + isp.ToString + " sec"
-            Label_Ito_T7.Text = "Ito=" + ito.ToString + " N/sec"
+            Label_Ito_T7.Text = "Ito=" + ito.ToString + " N·s"
             Label_Mgr_T7.Text = "Mgr=" + mgr.ToString + " gr"
             Label_CLASS_T7.Text = "CLASS " + motor_class
             Label_M_LEVEL_T7.Text = motor_level
@@ -1193,7 +1193,7 @@ Partial Public Class GARVEVEL_APP
 
             Label_Fmax_T7_SUMMARY.Text = "Fmax=" + fmax_value.ToString + " N"
             Label_Favg_T7_SUMMARY.Text = "Favg=" + favg.ToString + " N"
-            Label_Ito_T7_SUMMARY.Text = "Ito=" + ito.ToString + " N/sec"
+            Label_Ito_T7_SUMMARY.Text = "Ito=" + ito.ToString + " N·s"
             Label_Isp_T7_SUMMARY.Text = "Isp=" + isp.ToString + " sec"
             Label_Tburn_T7_SUMMARY.Text = "Tburn=" + tburn.ToString + " sec"
             Label_Mgr_T7_SUMMARY.Text = "Mgr=" + mgr.ToString + " gr"

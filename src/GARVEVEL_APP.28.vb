@@ -744,7 +744,7 @@ Partial Public Class GARVEVEL_APP
             Label_Favg_T8.Text = "Favg=" + favg.ToString + " N"
             Label_Tburn_T8.Text = "Tburn=" + tburn.ToString + " sec"
             Label_Isp_T8.Text = "Isp=" + isp.ToString + " sec"
-            Label_Ito_T8.Text = "Ito=" + ito.ToString + " N/sec"
+            Label_Ito_T8.Text = "Ito=" + ito.ToString + " N·s"
             Label_Mgr_T8.Text = "Mgr=" + mgr.ToString + " gr"
 
             Label_CLASS_T8.Text = "CLASS " + motor_class
@@ -762,7 +762,7 @@ Partial Public Class GARVEVEL_APP
 
             Label_Fmax_T8_SUMMARY.Text = "Fmax=" + fmax_value.ToString + " N"
             Label_Favg_T8_SUMMARY.Text = "Favg=" + favg.ToString + " N"
-            Label_Ito_T8_SUMMARY.Text = "Ito=" + ito.ToString + " N/sec"
+            Label_Ito_T8_SUMMARY.Text = "Ito=" + ito.ToString + " N·s"
             Label_Isp_T8_SUMMARY.Text = "Isp=" + isp.ToString + " sec"
             Label_Tburn_T8_SUMMARY.Text = "Tburn=" + tburn.ToString + " sec"
             Label_Mgr_T8_SUMMARY.Text = "Mgr=" + mgr.ToString + " gr"
@@ -1650,7 +1650,7 @@ Partial Public Class GARVEVEL_APP
             Label_Favg_T8.Text = "Favg=" + favg.ToString + " N"
             Label_Tburn_T8.Text = "Tburn=" + tburn.ToString + " sec"
             Label_Isp_T8.Text = "Isp=" + isp.ToString + " sec"
-            Label_Ito_T8.Text = "Ito=" + ito.ToString + " N/sec"
+            Label_Ito_T8.Text = "Ito=" + ito.ToString + " N·s"
             Label_Mgr_T8.Text = "Mgr=" + mgr.ToString + " gr"
 
             Label_CLASS_T8.Text = "CLASS " + motor_class
@@ -1668,7 +1668,7 @@ Partial Public Class GARVEVEL_APP
 
             Label_Fmax_T8_SUMMARY.Text = "Fmax=" + fmax_value.ToString + " N"
             Label_Favg_T8_SUMMARY.Text = "Favg=" + favg.ToString + " N"
-            Label_Ito_T8_SUMMARY.Text = "Ito=" + ito.ToString + " N/sec"
+            Label_Ito_T8_SUMMARY.Text = "Ito=" + ito.ToString + " N·s"
             Label_Isp_T8_SUMMARY.Text = "Isp=" + isp.ToString + " sec"
             Label_Tburn_T8_SUMMARY.Text = "Tburn=" + tburn.ToString + " sec"
             Label_Mgr_T8_SUMMARY.Text = "Mgr=" + mgr.ToString + " gr"

@@ -538,7 +538,7 @@ Partial Public Class GARVEVEL_APP
 
             Label_Fmax_T4_SUMMARY.Text = "Fmax=" + fmax_value.ToString + " N"
             Label_Favg_T4_SUMMARY.Text = "Favg=" + favg.ToString + " N"
-            Label_Ito_T4_SUMMARY.Text = "Ito=" + ito.ToString + " N/sec"
+            Label_Ito_T4_SUMMARY.Text = "Ito=" + ito.ToString + " N·s"
             Label_Isp_T4_SUMMARY.Text = "Isp=" + isp.ToString + " sec"
             Label_Tburn_T4_SUMMARY.Text = "Tburn=" + tburn.ToString + " sec"
             Label_Mgr_T4_SUMMARY.Text = "Mgr=" + mgr.ToString + " gr"
@@ -1117,7 +1117,7 @@ Partial Public Class GARVEVEL_APP
             Label_Favg_T4.Text = "Favg=" + favg.ToString + " N"
             Label_Tburn_T4.Text = "Tburn=" + tburn.ToString + " sec"
             Label_Isp_T4.Text = "Isp=" + isp.ToString + " sec"
-            Label_Ito_T4.Text = "Ito=" + ito.ToString + " N/sec"
+            Label_Ito_T4.Text = "Ito=" + ito.ToString + " N·s"
             Label_Mgr_T4.Text = "Mgr=" + mgr.ToString + " gr"
             Label_CLASS_T4.Text = "CLASS " + motor_class
             Label_M_LEVEL_T4.Text = motor_level
@@ -1134,7 +1134,7 @@ Partial Public Class GARVEVEL_APP
 
             Label_Fmax_T4_SUMMARY.Text = "Fmax=" + fmax_value.ToString + " N"
             Label_Favg_T4_SUMMARY.Text = "Favg=" + favg.ToString + " N"
-            Label_Ito_T4_SUMMARY.Text = "Ito=" + ito.ToString + " N/sec"
+            Label_Ito_T4_SUMMARY.Text = "Ito=" + ito.ToString + " N·s"
             Label_Isp_T4_SUMMARY.Text = "Isp=" + isp.ToString + " sec"
             Label_Tburn_T4_SUMMARY.Text = "Tburn=" + tburn.ToString + " sec"
             Label_Mgr_T4_SUMMARY.Text = "Mgr=" + mgr.ToString + " gr"

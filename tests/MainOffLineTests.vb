@@ -92,7 +92,7 @@ Public Class MainOffLineTests
                      OpenFile(form.Button_Open, DemoTest)
                      Assert.False(form.Button_DFT.Enabled)
                      form.Button_Plot.PerformClick()
-                     Assert.Equal("Fmax=19.61 N|Tfmax=0.15 sec|Favg=10.21 N|Tburn=0.55 sec|Isp=47.71 sec|Ito=5.61 N/sec|Mgr=12 gr|CLASS C|Low Power", Labels(form))
+                     Assert.Equal("Fmax=19.61 N|Tfmax=0.15 sec|Favg=10.21 N|Tburn=0.55 sec|Isp=47.71 sec|Ito=5.61 N·s|Mgr=12 gr|CLASS C|Low Power", Labels(form))
                      Assert.Equal({"2", "13"}, {form.TextBox_Xmin.Text, form.TextBox_Xmax.Text})
                      Dim startX = form.Chart1.Series("START_CHA").Points.Select(Function(p) p.XValue)
                      Dim endX = form.Chart1.Series("END_CHA").Points.Select(Function(p) p.XValue)

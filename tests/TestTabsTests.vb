@@ -19,8 +19,8 @@ Public Class TestTabsTests
                          Assert.Equal("1 1 1 10 DEMO_C 1 12 1", String.Join(" ", {"COEF_A", "COEF_B", "COEF_C", "COEF_T", "TEST_NAME", "TEST_N", "MGR", "TRIG_PORT"}.Select(Function(b) Ctl(form, "TextBox_" & b & t).Text)))
 
                          Plot(form, n, "CHA")
-                         Assert.Equal("Fmax=19.61 N|Tfmax=0.15 sec|Favg=10.21 N|Tburn=0.55 sec|Isp=47.71 sec|Ito=5.61 N/sec|Mgr=12 gr|CLASS C|Low Power", Labels(form, n))
-                         Assert.Equal("Fmax=19.61 N|Favg=10.21 N|Ito=5.61 N/sec|Isp=47.71 sec|Tburn=0.55 sec|Mgr=12 gr", SummaryLabels(form, n))
+                         Assert.Equal("Fmax=19.61 N|Tfmax=0.15 sec|Favg=10.21 N|Tburn=0.55 sec|Isp=47.71 sec|Ito=5.61 N·s|Mgr=12 gr|CLASS C|Low Power", Labels(form, n))
+                         Assert.Equal("Fmax=19.61 N|Favg=10.21 N|Ito=5.61 N·s|Isp=47.71 sec|Tburn=0.55 sec|Mgr=12 gr", SummaryLabels(form, n))
                          Assert.Equal("2 13", Ctl(form, "TextBox_Xmin" & t).Text & " " & Ctl(form, "TextBox_Xmax" & t).Text)
                          Dim chart = Ctl(form, "Chart" & t)
                          Assert.True(chart.ChartAreas("ChartArea" & t).Visible)

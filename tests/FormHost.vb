@@ -138,4 +138,7 @@ Public Module FormHost
         "0.45;1400;0;0;273;", "0.50;1200;0;0;276;", "0.55;700;0;0;278;", "0.60;200;0;0;279;",
         "0.65;0;0;0;280;", "0.70;0;0;0;280;", "'END OF DATA"}
 
+    ' The same burn cut off while the motor still pushes: the thrust never falls back to the baseline.
+    Public ReadOnly Unended As String() = DemoTest.Select(Function(l) If(l Like "0.[567]*", l.Substring(0, 5) & "1200;0;0;280;", l)).ToArray()
+
 End Module

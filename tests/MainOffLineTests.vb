@@ -113,6 +113,14 @@ Public Class MainOffLineTests
                      Assert.Equal({"3", "13"}, {form.TextBox_Xmin.Text, form.TextBox_Xmax.Text})
                      Assert.Equal("Tburn=0.5 sec", form.Label_R2.Text)
                      Assert.Equal({0.5, 0.5}, form.Chart1.Series("END_CHA").Points.Select(Function(p) p.XValue))
+
+                     ' A burn with no end is reported; the end of the burn before is not reused.
+                     form.TextBox_Input.Clear()
+                     form.TextBox_Output.Clear()
+                     OpenFile(form.Button_Open, Unended)
+                     form.TextBox_Xmin.Clear()
+                     form.TextBox_Xmax.Clear()
+                     ClickAnswering(form.Button_Plot, "OK")
                  End Using
              End Sub)
     End Sub

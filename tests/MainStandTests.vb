@@ -95,10 +95,9 @@ Public Class MainStandTests
                      Dim output As String() = Lines(form.TextBox_Output)
                      Assert.Equal(bank.Length - 2, output.Length)
                      Assert.Equal("6;0.25;19.61;0;0;26", output(5))
-                     form.Button_Apply.PerformClick()
+                     ' The end of the data stops the download by itself.
                      Assert.Equal("APPLY", form.Button_Apply.Text)
                      Assert.True(form.RadioButton_Off_Line.Checked)
-                     Assert.Equal(bank.Length - 2, Lines(form.TextBox_Output).Length)
                  End Using
              End Sub)
     End Sub

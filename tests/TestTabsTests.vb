@@ -45,9 +45,12 @@ Public Class TestTabsTests
                          Plot(form, n, "CHC")
                          Assert.False(Ctl(form, "CheckBox_CHA" & t).Checked)
                          Assert.Equal("CHCmax=0|TCHCmax=0 sec|CHCavg=0", Labels(form, n, 3))
+                         ' The tab's own Ymax box sets the top of the CH T axis.
+                         Ctl(form, "TextBox_Ymax" & t).Text = "40"
                          Plot(form, n, "CHT")
                          Assert.False(Ctl(form, "CheckBox_CHC" & t).Checked)
-                         Assert.Equal("Tmax=27.9 C|TTmax=0.5 sec|Tavg=29.2 C", Labels(form, n, 3))
+                         Assert.Equal("Tmax=27.9 C|TTmax=0.5 sec|Tavg=26.55 C", Labels(form, n, 3))
+                         Assert.Equal(40.0, chart.ChartAreas("ChartArea" & t).AxisY.Maximum)
                          Assert.Equal(41, chart.Series("T" & n & "_CHT").Points.Count)
 
                          Ctl(form, "Button_RESET" & t).PerformClick()
@@ -62,6 +65,12 @@ Public Class TestTabsTests
                          Plot(form, n, "CHB")
                          Assert.Equal("Fmax=19.61 N|Tfmax=0.15 sec|Favg=10.21 N|Tburn=0.55 sec", Labels(form, n, 4))
                          Assert.Equal(19.61, Ys(chart.Series("T" & n & "_CHB")).Max())
+                         Ctl(form, "Button_RESET" & t).PerformClick()
+
+                         ' A burn with no end is reported; the end of the burn before is not reused.
+                         Open(form, n, Unended)
+                         Ctl(form, "CheckBox_CHA" & t).Checked = True
+                         ClickAnswering(Ctl(form, "Button_PLOT" & t), "OK")
                          Ctl(form, "Button_RESET" & t).PerformClick()
                      Next
                  End Using

@@ -128,18 +128,18 @@ Partial Public Class GARVEVEL_APP
                 ' standard gravity divided by 1000, so raw times coefficient goes to newtons.
                 ' Example: raw 2000 with coefficient 0.5 gives 1000, so the label shows 1.0000 and
                 ' CH(2) becomes 9.81.
-                temp = CDbl(Double.Parse(CH(2)) * coefa * 0.00980665)
+                temp = Double.Parse(CH(2)) * coefa * 0.00980665
                 CH(2) = Math.Round(temp, 2).ToString()
 
-                temp = CDbl(Double.Parse(CH(3)) * coefb * 0.00980665)
+                temp = Double.Parse(CH(3)) * coefb * 0.00980665
                 CH(3) = Math.Round(temp, 2).ToString()
 
-                temp = CDbl(Double.Parse(CH(4)) * coefc * 0.00980665)
+                temp = Double.Parse(CH(4)) * coefc * 0.00980665
                 CH(4) = Math.Round(temp, 2).ToString()
 
                 ' A zero temperature coefficient gives Infinity or NaN here rather than an
                 ' exception, and that text goes into the table.
-                temp = CDbl(Double.Parse(CH(5)) / coeft)
+                temp = Double.Parse(CH(5)) / coeft
                 CH(5) = Math.Round(temp, 2).ToString()
 
                 dt.Rows.Add(CH(0), CH(1), CH(2), CH(3), CH(4), CH(5))

@@ -193,7 +193,7 @@ Partial Public Class GARVEVEL_APP
 
     End Sub
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_Save.Click
+    Private Sub Button_Save_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_Save.Click
 
         ' Every header line starts with an apostrophe. The open routine skips such lines, so the
         ' header and notes are never read back as data.

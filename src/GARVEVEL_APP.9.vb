@@ -48,7 +48,7 @@ Partial Public Class GARVEVEL_APP
     ''' Set-up order: the single-instance check, then the culture, then the HID link, then the
     ''' tables, labels, help text and log.
     ''' </summary>
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub GARVEVEL_APP_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         'check for previous instance
         objMutex = New System.Threading.Mutex(False, "MyApplicationName")
@@ -324,7 +324,7 @@ Partial Public Class GARVEVEL_APP
 
     End Sub
 
-    Private Sub Form1_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub GARVEVEL_APP_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
 
         ' The HID connection is released when the form closes.
         DisconnectFromHID()

@@ -83,23 +83,15 @@ Partial Public Class GARVEVEL_APP
                 If (dt.Rows(dt.Rows.Count - 1)(2) < CH2_live_y_min_abs) Then
                     CH2_live_y_min_abs = dt.Rows(dt.Rows.Count - 1)(2)
                     CH2_live_y_min = CH2_live_y_min_abs
-                    If (CH2_live_y_min > 0) Then
-                        ' Pads a positive minimum down by 0.5% so the lowest point does not sit on
-                        ' the axis edge: a minimum of 200 becomes 199.
-                        CH2_live_y_min = CH2_live_y_min - Math.Abs(CH2_live_y_min * 0.005)
-                    Else
-                        CH2_live_y_min = CH2_live_y_min - Math.Abs(CH2_live_y_min * 0.005)
-                    End If
+                    ' Pads the minimum down by 0.5% so the lowest point does not sit on
+                    ' the axis edge: a minimum of 200 becomes 199.
+                    CH2_live_y_min = CH2_live_y_min - Math.Abs(CH2_live_y_min * 0.005)
 
                 Else
                     ' With no new low, the limit is rebuilt from the stored extreme on every
                     ' sample, so the padding never piles up from one sample to the next.
                     CH2_live_y_min = CH2_live_y_min_abs
-                    If (CH2_live_y_min > 0) Then
-                        CH2_live_y_min = CH2_live_y_min - Math.Abs(CH2_live_y_min * 0.005)
-                    Else
-                        CH2_live_y_min = CH2_live_y_min - Math.Abs(CH2_live_y_min * 0.005)
-                    End If
+                    CH2_live_y_min = CH2_live_y_min - Math.Abs(CH2_live_y_min * 0.005)
                 End If
             End If
 
@@ -226,19 +218,11 @@ Partial Public Class GARVEVEL_APP
                 If (dt.Rows(dt.Rows.Count - 1)(3) < CH3_live_y_min_abs) Then
                     CH3_live_y_min_abs = dt.Rows(dt.Rows.Count - 1)(3)
                     CH3_live_y_min = CH3_live_y_min_abs
-                    If (CH3_live_y_min > 0) Then
-                        CH3_live_y_min = CH3_live_y_min - Math.Abs(CH3_live_y_min * 0.005)
-                    Else
-                        CH3_live_y_min = CH3_live_y_min - Math.Abs(CH3_live_y_min * 0.005)
-                    End If
+                    CH3_live_y_min = CH3_live_y_min - Math.Abs(CH3_live_y_min * 0.005)
 
                 Else
                     CH3_live_y_min = CH3_live_y_min_abs
-                    If (CH3_live_y_min > 0) Then
-                        CH3_live_y_min = CH3_live_y_min - Math.Abs(CH3_live_y_min * 0.005)
-                    Else
-                        CH3_live_y_min = CH3_live_y_min - Math.Abs(CH3_live_y_min * 0.005)
-                    End If
+                    CH3_live_y_min = CH3_live_y_min - Math.Abs(CH3_live_y_min * 0.005)
                 End If
             End If
 
@@ -355,19 +339,11 @@ Partial Public Class GARVEVEL_APP
                 If (dt.Rows(dt.Rows.Count - 1)(4) < CH4_live_y_min_abs) Then
                     CH4_live_y_min_abs = dt.Rows(dt.Rows.Count - 1)(4)
                     CH4_live_y_min = CH4_live_y_min_abs
-                    If (CH4_live_y_min > 0) Then
-                        CH4_live_y_min = CH4_live_y_min - Math.Abs(CH4_live_y_min * 0.005)
-                    Else
-                        CH4_live_y_min = CH4_live_y_min - Math.Abs(CH4_live_y_min * 0.005)
-                    End If
+                    CH4_live_y_min = CH4_live_y_min - Math.Abs(CH4_live_y_min * 0.005)
 
                 Else
                     CH4_live_y_min = CH4_live_y_min_abs
-                    If (CH4_live_y_min > 0) Then
-                        CH4_live_y_min = CH4_live_y_min - Math.Abs(CH4_live_y_min * 0.005)
-                    Else
-                        CH4_live_y_min = CH4_live_y_min - Math.Abs(CH4_live_y_min * 0.005)
-                    End If
+                    CH4_live_y_min = CH4_live_y_min - Math.Abs(CH4_live_y_min * 0.005)
                 End If
             End If
 
@@ -477,19 +453,11 @@ Partial Public Class GARVEVEL_APP
                 If (dt.Rows(dt.Rows.Count - 1)(5) < CH5_live_y_min_abs) Then
                     CH5_live_y_min_abs = dt.Rows(dt.Rows.Count - 1)(5)
                     CH5_live_y_min = CH5_live_y_min_abs
-                    If (CH5_live_y_min > 0) Then
-                        CH5_live_y_min = CH5_live_y_min - Math.Abs(CH5_live_y_min * 0.005)
-                    Else
-                        CH5_live_y_min = CH5_live_y_min - Math.Abs(CH5_live_y_min * 0.005)
-                    End If
+                    CH5_live_y_min = CH5_live_y_min - Math.Abs(CH5_live_y_min * 0.005)
 
                 Else
                     CH5_live_y_min = CH5_live_y_min_abs
-                    If (CH5_live_y_min > 0) Then
-                        CH5_live_y_min = CH5_live_y_min - Math.Abs(CH5_live_y_min * 0.005)
-                    Else
-                        CH5_live_y_min = CH5_live_y_min - Math.Abs(CH5_live_y_min * 0.005)
-                    End If
+                    CH5_live_y_min = CH5_live_y_min - Math.Abs(CH5_live_y_min * 0.005)
                 End If
             End If
 

@@ -683,6 +683,14 @@ Partial Public Class GARVEVEL_APP
 
         If CheckBox_NET.Checked Then
 
+            ' The weight goes out in one byte, so text that is not a whole number from 0 to 255
+            ' is refused before the first packet, and NET can be ticked again.
+            If Not Integer.TryParse(TextBox_CAL_WEIGHT.Text, weight) OrElse weight < 0 OrElse weight > 255 Then
+                MsgBox("THE WEIGHT MUST BE A WHOLE NUMBER FROM 0 TO 255", MsgBoxStyle.OkOnly + MsgBoxStyle.Exclamation, "CALIBRATION")
+                CheckBox_NET.Checked = False
+                Exit Sub
+            End If
+
             BufferOut(0) = 0
 
             ' Code 9 is sent with the KG_GR box unchecked, 99 with it checked. This packet is
@@ -696,9 +704,6 @@ Partial Public Class GARVEVEL_APP
             hidWriteEx(VendorID1, ProductID1, BufferOut(0))
             Thread.Sleep(500)
 
-            ' Integer.Parse throws on empty or non-integer text such as "1.5". The exception
-            ' happens after the first packet has already been sent.
-            weight = Integer.Parse(TextBox_CAL_WEIGHT.Text)
             BufferOut(0) = 0
             ' The weight is sent in byte 1, the same byte the command codes use.
             BufferOut(1) = weight

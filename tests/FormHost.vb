@@ -101,10 +101,15 @@ Public Module FormHost
         Return form.GetType().GetField(name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).GetValue(form)
     End Function
 
-    ' Clicks the button as the user does and answers, in turn, each modal box that opens: a file
-    ' dialog gets the answer as its file name and its Open/Save button, any other box the button
-    ' captioned with the answer. Fails when a box was not answered or an answer was not asked for.
+    ' Clicks the button as the user does and answers each modal box that opens, as Answering does.
     Public Sub ClickAnswering(ByVal button As Button, ByVal ParamArray answers As String())
+        Answering(AddressOf button.PerformClick, answers)
+    End Sub
+
+    ' Does what the user does and answers, in turn, each modal box that opens: a file dialog gets
+    ' the answer as its file name and its Open/Save button, any other box the button captioned
+    ' with the answer. Fails when a box was not answered or an answer was not asked for.
+    Public Sub Answering(ByVal userAction As Action, ByVal ParamArray answers As String())
         Dim left As New Queue(Of String)(answers)
         Dim unasked As String = Nothing
         Using tm As New Windows.Forms.Timer With {.Interval = 50}
@@ -118,7 +123,7 @@ Public Module FormHost
                                     box.Controls.OfType(Of Button)().First(Function(b) If(fileName Is Nothing, b.Text = answer, b.Text = "Open" OrElse b.Text = "Save")).PerformClick()
                                 End Sub
             tm.Start()
-            button.PerformClick()
+            userAction()
         End Using
         Assert.Null(unasked)
         Assert.Empty(left)

@@ -179,6 +179,11 @@ Public Class MainStandTests
         Assert.Equal("1", form.TextBox_CAL_WEIGHT.Text)
         Assert.True(form.CheckBox_NET.Visible And form.CheckBox_KG_GR.Visible)
         Assert.Equal("STOP", form.Button_Apply.Text)
+        ' A weight that does not fit the byte is refused before anything is sent; NET can be ticked again.
+        form.TextBox_CAL_WEIGHT.Text = "1.5"
+        Answering(Sub() form.CheckBox_NET.Checked = True, "OK")
+        Assert.False(form.CheckBox_NET.Checked)
+        Assert.Equal(Color.Red, form.OvalShape4.BackColor)
         form.TextBox_CAL_WEIGHT.Text = weight
         form.CheckBox_KG_GR.Checked = grams
         form.CheckBox_NET.Checked = True

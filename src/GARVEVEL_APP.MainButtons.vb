@@ -457,6 +457,12 @@ Partial Public Class GARVEVEL_APP
         ' grid settings, and ends any running mode.
         If MsgBox("ATTENTION ALL DATA WILL BE LOST", vbYesNo + vbExclamation, "RESET") = vbYes Then
 
+            ' A running session or download is stopped on the stand too, as STOP does.
+            If Button_Apply.Text = "STOP" Then
+                BufferOut(0) = 0
+                BufferOut(1) = 254
+                hidWriteEx(VendorID1, ProductID1, BufferOut(0))
+            End If
             Button_Apply.Text = "APPLY"
 
             Chart1.ChartAreas("CHA").Visible = False

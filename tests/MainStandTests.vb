@@ -72,6 +72,16 @@ Public Class MainStandTests
                      Assert.Equal(2, log.Count(Function(l) l = "CH_Coef;0.5;1;1;10;"))
                      Assert.Equal(2, log.Count(Function(l) l = "Info;MINE;1;12;1;"))
                      Assert.Equal(RowCount(form), log.Count(Function(l) l.EndsWith(";2000;0;0;250;")))
+
+                     ' RESET in the middle of a session stops the stand as well: no more readings come.
+                     form.RadioButton_Real_Time.Checked = True
+                     form.Button_Apply.PerformClick()
+                     Assert.True(WaitFor(Function() RowCount(form) > 0))
+                     ClickAnswering(form.Button_Reset, "Yes")
+                     Settle()
+                     Dim last As Byte() = CType(GetField(form, "TempBuffer"), Byte()).ToArray()
+                     WaitFor(Function() False, 0.3)
+                     Assert.Equal(last, CType(GetField(form, "TempBuffer"), Byte()))
                  End Using
              End Sub)
     End Sub

@@ -72,10 +72,10 @@ Partial Public Class GARVEVEL_APP
             '&&/////////////////////////////////////////////////////////////////
             '&& SET CHA min/max AUTO
 
-            If TextBox_Ymin.Text <> "" Then
+            If IsNumeric(TextBox_Ymin.Text) Then
                 ' The same two boxes give fixed limits for all four channels. The text is
-                ' converted to Double implicitly using the current culture, so text that is not a
-                ' number throws here and nothing after this line runs for the sample.
+                ' converted to Double implicitly using the current culture. Text that is not a
+                ' number yet, such as a lone "-" while typing, counts as empty.
                 CH2_live_y_min = TextBox_Ymin.Text
             Else
                 ' The cell is an Object, so this comparison is late-bound. Column 2 is the value
@@ -95,7 +95,7 @@ Partial Public Class GARVEVEL_APP
                 End If
             End If
 
-            If TextBox_Ymax.Text <> "" Then
+            If IsNumeric(TextBox_Ymax.Text) Then
                 CH2_live_y_max = TextBox_Ymax.Text
             Else
                 If (dt.Rows(dt.Rows.Count - 1)(2) > CH2_live_y_max_abs) Then
@@ -211,7 +211,7 @@ Partial Public Class GARVEVEL_APP
             '&&/////////////////////////////////////////////////////////////////
             '&& SET CHB min/max AUTO
 
-            If TextBox_Ymin.Text <> "" Then
+            If IsNumeric(TextBox_Ymin.Text) Then
                 CH3_live_y_min = TextBox_Ymin.Text
             Else
                 ' Column 3 feeds the CHB series and its readouts.
@@ -226,7 +226,7 @@ Partial Public Class GARVEVEL_APP
                 End If
             End If
 
-            If TextBox_Ymax.Text <> "" Then
+            If IsNumeric(TextBox_Ymax.Text) Then
                 CH3_live_y_max = TextBox_Ymax.Text
             Else
                 If (dt.Rows(dt.Rows.Count - 1)(3) > CH3_live_y_max_abs) Then
@@ -332,7 +332,7 @@ Partial Public Class GARVEVEL_APP
             '&&/////////////////////////////////////////////////////////////////
             '&& SET CHC min/max AUTO
 
-            If TextBox_Ymin.Text <> "" Then
+            If IsNumeric(TextBox_Ymin.Text) Then
                 CH4_live_y_min = TextBox_Ymin.Text
             Else
                 ' Column 4 feeds the PRESSURE series and its readouts.
@@ -347,7 +347,7 @@ Partial Public Class GARVEVEL_APP
                 End If
             End If
 
-            If TextBox_Ymax.Text <> "" Then
+            If IsNumeric(TextBox_Ymax.Text) Then
                 CH4_live_y_max = TextBox_Ymax.Text
             Else
                 If (dt.Rows(dt.Rows.Count - 1)(4) > CH4_live_y_max_abs) Then
@@ -446,7 +446,7 @@ Partial Public Class GARVEVEL_APP
             '&&/////////////////////////////////////////////////////////////////
             '&& SET CHT min/max AUTO
 
-            If TextBox_Ymin.Text <> "" Then
+            If IsNumeric(TextBox_Ymin.Text) Then
                 CH5_live_y_min = TextBox_Ymin.Text
             Else
                 ' Column 5 feeds the CHT series and its readouts.
@@ -461,7 +461,7 @@ Partial Public Class GARVEVEL_APP
                 End If
             End If
 
-            If TextBox_Ymax.Text <> "" Then
+            If IsNumeric(TextBox_Ymax.Text) Then
                 CH5_live_y_max = TextBox_Ymax.Text
             Else
                 If (dt.Rows(dt.Rows.Count - 1)(5) > CH5_live_y_max_abs) Then

@@ -62,6 +62,11 @@ Public Class MainStandTests
                      Assert.Equal("1.0000", form.Label_weight.Text)
                      Assert.True(form.Chart1.ChartAreas("CHA").Visible)
                      Assert.True(form.Chart1.Series("THRUST").Points.Count > 10)
+                     ' A limit still being typed leaves the axis automatic and the plot going.
+                     form.TextBox_Ymin.Text = "-"
+                     Dim plotted As Integer = form.Chart1.Series("THRUST").Points.Count
+                     Assert.True(WaitFor(Function() form.Chart1.Series("THRUST").Points.Count > plotted + 10))
+                     form.TextBox_Ymin.Text = ""
                      form.Button_Apply.PerformClick()
                      Assert.Equal("APPLY", form.Button_Apply.Text)
                      Assert.True(form.RadioButton_Off_Line.Checked)

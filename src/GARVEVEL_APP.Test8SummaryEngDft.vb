@@ -186,6 +186,12 @@ Partial Public Class GARVEVEL_APP
         ResetEng()
     End Sub
     Private Sub Button_Create_ENG_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_Create_ENG.Click
+        ' MGR and MMO go into the header in kilograms, so both must be numbers before a file is
+        ' chosen and opened.
+        If Not IsNumeric(TextBox_ENG_MGR.Text) Or Not IsNumeric(TextBox_ENG_MMO.Text) Then
+            MsgBox("GRAIN WEIGHT AND MOTOR WEIGHT MUST BE NUMBERS", MsgBoxStyle.OkOnly + MsgBoxStyle.Exclamation, "ENG")
+            Exit Sub
+        End If
         Directory.CreateDirectory(Directory.GetCurrentDirectory() & "\ENGINES")
         saveFileDialog1.InitialDirectory = Directory.GetCurrentDirectory() & "\ENGINES"
         saveFileDialog1.Filter = "ENG Files (*.eng*)|*.eng"
@@ -208,7 +214,7 @@ Partial Public Class GARVEVEL_APP
                 End If
             Next
             ' Header order is code, diameter, length, delays, MGR and MMO converted from grams to
-            ' kilograms, then manufacturer. CDbl throws if MGR or MMO is empty or not numeric.
+            ' kilograms, then manufacturer.
             SaveString = TextBox_ENG_CODE.Text & " " & TextBox_ENG_DIAMETER.Text & " " & TextBox_ENG_LENGTH.Text & " " & TextBox_ENG_DELAYS.Text & " " & (CDbl(TextBox_ENG_MGR.Text) / 1000).ToString & " " & (CDbl(TextBox_ENG_MMO.Text) / 1000).ToString & " " & TextBox_ENG_MAN.Text
             sw.WriteLine(SaveString)
             ReDim temp_string_array(-1)

@@ -178,6 +178,9 @@ Public Class TestTabsTests
                      Open(form, 1, DemoTest)
                      Plot(form, 1, "CHA")
                      form.Button_ENG_T1.PerformClick()
+                     ' Without the motor weight no file is opened.
+                     ClickAnswering(form.Button_Create_ENG, "OK")
+                     Assert.False(Directory.Exists("ENGINES"))
                      form.TextBox_ENG_DIAMETER.Text = "18"
                      form.TextBox_ENG_LENGTH.Text = "70"
                      form.TextBox_ENG_DELAYS.Text = "3-5"
